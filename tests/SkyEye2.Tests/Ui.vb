@@ -1,0 +1,110 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the programs' forms on one message-pumping thread, as their own start would, and
+''' answers the modal dialogs they open.
+''' </summary>
+Public Module Ui
+    Private pumpForm As Form
+    Private pumpThread As Thread
+
+    Private Function Pump() As Form
+        ' Application.Exit, as the programs call it, ends this thread's loop too: then start anew.
+        If pumpForm Is Nothing OrElse pumpForm.IsDisposed OrElse Not pumpThread.IsAlive Then
+            Dim ready As New ManualResetEvent(False)
+            pumpThread = New Thread(Sub()
+                                    pumpForm = New Form
+                                    Dim h = pumpForm.Handle
+                                    ready.Set()
+                                    Application.Run()
+                                End Sub)
+            pumpThread.IsBackground = True
+            pumpThread.SetApartmentState(ApartmentState.STA)
+            pumpThread.Start()
+            ready.WaitOne()
+        End If
+        Return pumpForm
+    End Function
+
+    ''' <summary>Runs action on the forms' thread and waits for it.</summary>
+    Public Sub Run(ByVal action As Action)
+        Dim failure As Exception = Nothing
+        Pump().Invoke(New MethodInvoker(Sub()
+                                            Try
+                                                action()
+                                            Catch ex As Exception
+                                                failure = ex
+                                            End Try
+                                        End Sub))
+        If failure IsNot Nothing Then Throw New Exception("On the forms' thread: " & failure.Message, failure)
+    End Sub
+
+    Public Function [Get](Of T)(ByVal value As Func(Of T)) As T
+        Dim result As T
+        Run(Sub() result = value())
+        Return result
+    End Function
+
+    ''' <summary>Waits, with the forms' thread pumping, until condition holds.</summary>
+    Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 20) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do
+            If [Get](condition) Then Return True
+            Thread.Sleep(50)
+        Loop While Now < until
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Starts action on the forms' thread and answers each modal dialog it opens, in turn, with
+    ''' the given results; returns the dialogs' texts (a message box's message).
+    ''' </summary>
+    Public Function Answering(ByVal action As Action, ByVal ParamArray answers() As DialogResult) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim done As Boolean, failure As Exception = Nothing
+        Dim known As New HashSet(Of Form)
+        Run(Sub() known.UnionWith(Application.OpenForms.Cast(Of Form)()))
+        Pump().BeginInvoke(New MethodInvoker(Sub()
+                                                 Try
+                                                     action()
+                                                 Catch ex As Exception
+                                                     failure = ex
+                                                 End Try
+                                                 done = True
+                                             End Sub))
+        For Each answer As DialogResult In answers
+            Dim dialog As Form = Nothing
+            Assert.True(WaitFor(Function()
+                                    dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal And f.Visible And Not known.Contains(f))
+                                    Return dialog IsNot Nothing Or done
+                                End Function), "no dialog opened")
+            If dialog Is Nothing Then Exit For
+            Run(Sub()
+                    Dim field As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    texts.Add(If(field Is Nothing, dialog.Text, CStr(field.GetValue(dialog))))
+                    known.Add(dialog)
+                    dialog.DialogResult = answer
+                End Sub)
+        Next
+        Assert.True(WaitFor(Function() done), "the action did not end")
+        If failure IsNot Nothing Then Throw New Exception("On the forms' thread: " & failure.Message, failure)
+        Return texts
+    End Function
+
+    ''' <summary>A path in this repository.</summary>
+    Public Function RepoPath(ByVal ParamArray parts() As String) As String
+        Dim root As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Ui).Assembly.Location), "..", "..", "..", "..", "..")
+        Return IO.Path.GetFullPath(IO.Path.Combine({root}.Concat(parts).ToArray()))
+    End Function
+
+    ''' <summary>A scratch folder below the test run's HOME.</summary>
+    Public Function Scratch(ByVal name As String) As String
+        Dim path As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "scratch", name)
+        If Directory.Exists(path) Then Directory.Delete(path, True)
+        Directory.CreateDirectory(path)
+        Return path
+    End Function
+End Module
