@@ -361,7 +361,7 @@ Partial Public Class Form1
 
         Try
 
-            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\gallavex\skyeye2\DarkFrame.bmp") = False And darkSubtractCheckBoxValue = True Then
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\DarkFrame.bmp") = False And darkSubtractCheckBoxValue = True Then
                 Timer_Sequence.Enabled = False
 
                 MessageBox.Show("Please take a dark frame before continuing.", "SkyEye 2", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -379,10 +379,10 @@ Partial Public Class Form1
             If stopApp = False Then Exit Sub
 
             ' Bitmap.FromFile keeps the file open until bmap is disposed in TextImage.
-            If My.Computer.FileSystem.FileExists(FullFileName) Then bmap = Bitmap.FromFile(FullFileName) Else ErrorMessage = "bmap file not found" : WriteErrorLog() : Exit Sub
+            If My.Computer.FileSystem.FileExists(FullFileName) Then bmap = Bitmap.FromFile(IO.Path.GetFullPath(FullFileName)) Else ErrorMessage = "bmap file not found" : WriteErrorLog() : Exit Sub
 
-            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\gallavex\skyeye2\DarkFrame.bmp") Then
-                DarkBitmap = New Bitmap(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\gallavex\skyeye2\DarkFrame.bmp")
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\DarkFrame.bmp") Then
+                DarkBitmap = New Bitmap(IO.Path.GetFullPath(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\DarkFrame.bmp"))
             End If
 
             Dim ExposureFactor As Integer
@@ -511,7 +511,7 @@ Partial Public Class Form1
 
             If stopApp = False Then Exit Sub
 
-            If My.Computer.FileSystem.FileExists(FullFileName) Then bmap = Bitmap.FromFile(FullFileName) Else ErrorMessage = "bmap file not found" : WriteErrorLog() : Exit Sub
+            If My.Computer.FileSystem.FileExists(FullFileName) Then bmap = Bitmap.FromFile(IO.Path.GetFullPath(FullFileName)) Else ErrorMessage = "bmap file not found" : WriteErrorLog() : Exit Sub
 
             Dim ExposureFactor As Integer
 
@@ -618,11 +618,11 @@ Partial Public Class Form1
 
                 myEncoderParameters.Param(0) = qualityParam
 
-                gBmap.Save(FileFolderName & "\" & ImageName & " " & (PicNumber - 1).ToString & ".jpg", jpgEncoder, myEncoderParameters)
+                gBmap.Save(IO.Path.GetFullPath(FileFolderName & "\" & ImageName & " " & (PicNumber - 1).ToString & ".jpg"), jpgEncoder, myEncoderParameters)
 
 
                 If My.Computer.FileSystem.FileExists(FileFolderName & "\" & ImageName & " " & (PicNumber - 1).ToString & ".jpg") Then : PictureBox2.Refresh()
-                    PictureBox2.Load(FileFolderName & "\" & ImageName & " " & (PicNumber - 1).ToString & ".jpg")
+                    PictureBox2.Load(IO.Path.GetFullPath(FileFolderName & "\" & ImageName & " " & (PicNumber - 1).ToString & ".jpg"))
                 End If
             End Using
 

@@ -324,7 +324,7 @@ Partial Public Class Form1
          ' last captured image's upload file.
          Dim phFilename As String = FileFolderName & "\" & ImageName & ".jpg"
 
-         BitmapPH.Save(phFilename, System.Drawing.Imaging.ImageFormat.Jpeg)
+         BitmapPH.Save(IO.Path.GetFullPath(phFilename), System.Drawing.Imaging.ImageFormat.Jpeg)
          FileUploadName = phFilename
          Form2.UploadFile = FileUploadName
          Form2.TargetPath = Form8.ServerPathTextBox.Text
@@ -355,7 +355,7 @@ Partial Public Class Form1
          Dim logoBMP As Bitmap = My.Resources.SkyEyeII_logo_1
          ' The folder under My Documents must already exist or Save throws, and the error is
          ' logged.
-         logoBMP.Save(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\SkyEyeII_logo_1.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+         logoBMP.Save(IO.Path.GetFullPath(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\SkyEyeII_logo_1.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
          PictureBox2.Image = logoBMP
          Form2.UploadFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\SkyEyeII_logo_1.jpg"
          Form2.TargetPath = Form8.ServerPathTextBox.Text
@@ -700,7 +700,7 @@ Partial Public Class Form1
             Form8.ProgressBarDark.Visible = False
 
             darkFrameRoutine = False
-            PictureBox2.Load(settingsFolder & "DarkFrame.bmp")
+            PictureBox2.Load(IO.Path.GetFullPath(settingsFolder & "DarkFrame.bmp"))
 
 
             _colorSaturation.Value = userSaturationValue

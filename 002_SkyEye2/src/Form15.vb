@@ -16,8 +16,8 @@ Public Class Form15
 
     Private Sub btnFetch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFetch.Click
         ' Fetch only looks in this fixed Documents subfolder; anywhere else needs the Find button.
-        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\gallavex\skyeye2\DarkFrame.bmp") Then
-            PathName = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\gallavex\skyeye2\DarkFrame.bmp"
+        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\DarkFrame.bmp") Then
+            PathName = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\DarkFrame.bmp"
         Else
             MessageBox.Show("Cannot locate 'DarkFrame.bmp'. Please manually navigate to the correct file location", "Pedestal Finder", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -48,7 +48,7 @@ Public Class Form15
 
             ' Acquire the darkframe to use for Darkframe subtraction by extracting dark frame
             If My.Computer.FileSystem.FileExists(PathName) Then
-                DarkBitMap = New System.Drawing.Bitmap(PathName)
+                DarkBitMap = New System.Drawing.Bitmap(IO.Path.GetFullPath(PathName))
             Else
                 ' A missing file returns silently, leaving earlier values unchanged.
                 Exit Sub

@@ -147,7 +147,7 @@ Public Class Form7
             FilenameOnly = TempString2
             Dim dir As String = System.IO.Path.GetDirectoryName(SavedPath)
             PathString = dir & "\" & FilenameOnly & Filenumber & ImageFormatType
-            PictureBox1.Load(PathString)
+            PictureBox1.Load(IO.Path.GetFullPath(PathString))
             FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
 
             Dim di As New IO.DirectoryInfo(dir)
@@ -215,7 +215,7 @@ Public Class Form7
                 Filenumber = MinFilenumber
             End If
 
-            PictureBox1.Load(PathString)
+            PictureBox1.Load(IO.Path.GetFullPath(PathString))
             TrackBar1.Value = Filenumber
             FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
         Catch ex As Exception
@@ -241,7 +241,7 @@ Public Class Form7
                 If Not File.Exists(PathString) Then
                     MessageBox.Show("Frame number " & TextBox1.Text & " is out of range.", "SkyEye Viewer")
                 End If
-                PictureBox1.Load(PathString)
+                PictureBox1.Load(IO.Path.GetFullPath(PathString))
                 TrackBar1.Value = Filenumber
                 FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
 
@@ -269,7 +269,7 @@ Public Class Form7
                 Exit Sub
             End If
 
-            PictureBox1.Load(PathString)
+            PictureBox1.Load(IO.Path.GetFullPath(PathString))
             TrackBar1.Value = Filenumber
             FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
             Play.Text = "Play"
@@ -303,7 +303,7 @@ Public Class Form7
             If File.Exists(PathString) = False Then
                 Filenumber = Filenumber + 1
             Else
-                PictureBox1.Load(PathString)
+                PictureBox1.Load(IO.Path.GetFullPath(PathString))
                 TrackBar1.Value = Filenumber
                 FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
                 Play.Text = "Play"
@@ -355,7 +355,7 @@ Public Class Form7
                 End If
                 Exit Sub
             End If
-            PictureBox1.Load(PathString)
+            PictureBox1.Load(IO.Path.GetFullPath(PathString))
             TrackBar1.Value = Filenumber
             FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
             TimerSpeed = TimerSpeed + 1
@@ -378,7 +378,7 @@ Public Class Form7
         Try
             Dim dir As String = System.IO.Path.GetDirectoryName(PathString)
             PathString = dir & "\" & FilenameOnly & Filenumber & ImageFormatType
-            PictureBox1.Load(PathString)
+            PictureBox1.Load(IO.Path.GetFullPath(PathString))
             Filenumber = TrackBar1.Value
             FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
             If Filenumber >= MaxFileNumber Then
@@ -606,18 +606,18 @@ Public Class Form7
         Try
             dir = System.IO.Path.GetDirectoryName(PathString)
             If IO.File.Exists(dir & "\" & FilenameOnly & Filenumber + 1 & ImageFormatType) Then
-                current_bmap = New Bitmap(dir & "\" & FilenameOnly & Filenumber + 1 & ImageFormatType)
+                current_bmap = New Bitmap(IO.Path.GetFullPath(dir & "\" & FilenameOnly & Filenumber + 1 & ImageFormatType))
             Else
                 Filenumber = MaxFileNumber
                 startButtontoggle = 2
                 Exit Sub
             End If
             If IO.File.Exists(dir & "\" & FilenameOnly & Filenumber & ImageFormatType) Then
-                prev_bmap = New Bitmap(dir & "\" & FilenameOnly & Filenumber & ImageFormatType)
+                prev_bmap = New Bitmap(IO.Path.GetFullPath(dir & "\" & FilenameOnly & Filenumber & ImageFormatType))
             Else
                 ' When the earlier frame is missing, the next frame is compared with itself. With
                 ' sensitivity at least 60, x > x + sensitivity never holds, so nothing is flagged.
-                prev_bmap = New Bitmap(dir & "\" & FilenameOnly & Filenumber + 1 & ImageFormatType)
+                prev_bmap = New Bitmap(IO.Path.GetFullPath(dir & "\" & FilenameOnly & Filenumber + 1 & ImageFormatType))
             End If
 
             '===============================================================
@@ -832,7 +832,7 @@ Public Class Form7
             End If
 
             If startButtontoggle = 2 Then
-                PictureBox1.Load(PathString)
+                PictureBox1.Load(IO.Path.GetFullPath(PathString))
                 If pixeldetected = False Then
                     Anomaly_Location_Label.Text = "Paused"
                     startButtontoggle = 0
