@@ -623,8 +623,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Also reached from the Exit menu, which calls CloseProgram itself.
-        CloseProgram()
+        ' Also reached from the Exit menu, which calls CloseProgram itself. CloseProgram ends in
+        ' Application.Exit, which closes this form again: that second closing has already been done.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then CloseProgram()
 
     End Sub
 

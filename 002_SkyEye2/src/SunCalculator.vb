@@ -1,4 +1,4 @@
-Namespace Astronomy
+Namespace Global.Astronomy
     ''' <summary>
     ''' Sunrise and sunset by the standard sunrise equation, the sun's centre 0.833 degrees below
     ''' the horizon. timeZone is the zone's meridian in degrees (-75 is UTC-5); summer time adds an

@@ -32,14 +32,30 @@ Public Module Ui
     ''' <summary>Runs action on the forms' thread and waits for it.</summary>
     Public Sub Run(ByVal action As Action)
         Dim failure As Exception = Nothing
-        Pump().Invoke(New MethodInvoker(Sub()
-                                            Try
-                                                action()
-                                            Catch ex As Exception
-                                                failure = ex
-                                            End Try
-                                        End Sub))
+        Dim work As New MethodInvoker(Sub()
+                                          Try
+                                              action()
+                                          Catch ex As Exception
+                                              failure = ex
+                                          End Try
+                                      End Sub)
+        ' A loop that Application.Exit has ended takes no more work: then it goes to a new one.
+        Do
+            Dim form As Form = Pump(), thread As Thread = pumpThread
+            Dim result As IAsyncResult = form.BeginInvoke(work)
+            Do Until result.AsyncWaitHandle.WaitOne(100) Or Not thread.IsAlive
+            Loop
+            If result.IsCompleted Then Exit Do
+        Loop
         If failure IsNot Nothing Then Throw New Exception("On the forms' thread: " & failure.Message, failure)
+    End Sub
+
+    ''' <summary>Clicks the button of that text on form.</summary>
+    Public Sub Click(ByVal form As Control, ByVal text As String)
+        For Each c As Control In form.Controls
+            If TypeOf c Is Button And c.Text = text Then CType(c, Button).PerformClick() : Return
+            Click(c, text)
+        Next
     End Sub
 
     Public Function [Get](Of T)(ByVal value As Func(Of T)) As T
@@ -63,6 +79,11 @@ Public Module Ui
     ''' the given results; returns the dialogs' texts (a message box's message).
     ''' </summary>
     Public Function Answering(ByVal action As Action, ByVal ParamArray answers() As DialogResult) As List(Of String)
+        Return Answering(action, Nothing, answers)
+    End Function
+
+    ''' <summary>The same, with onDialog run on each dialog before it is answered.</summary>
+    Public Function Answering(ByVal action As Action, ByVal onDialog As Action(Of Form), ByVal ParamArray answers() As DialogResult) As List(Of String)
         Dim texts As New List(Of String)
         Dim done As Boolean, failure As Exception = Nothing
         Dim known As New HashSet(Of Form)
@@ -86,6 +107,7 @@ Public Module Ui
                     Dim field As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                     texts.Add(If(field Is Nothing, dialog.Text, CStr(field.GetValue(dialog))))
                     known.Add(dialog)
+                    If onDialog IsNot Nothing Then onDialog(dialog)
                     dialog.DialogResult = answer
                 End Sub)
         Next
