@@ -24,10 +24,23 @@ Public Module Ui
             pumpThread.IsBackground = True
             pumpThread.SetApartmentState(ApartmentState.STA)
             pumpThread.Start()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf DisposeForms
             ready.WaitOne()
         End If
         Return pumpForm
     End Function
+
+    ''' <summary>
+    ''' Disposes the forms left at the end, on their thread: Mono's finalizers fail on them once
+    ''' the display is gone.
+    ''' </summary>
+    Private Sub DisposeForms(ByVal sender As Object, ByVal e As EventArgs)
+        If pumpThread.IsAlive Then Run(Sub()
+                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                               f.Dispose()
+                                           Next
+                                       End Sub)
+    End Sub
 
     ''' <summary>Runs action on the forms' thread and waits for it.</summary>
     Public Sub Run(ByVal action As Action)
@@ -56,6 +69,16 @@ Public Module Ui
             If TypeOf c Is Button And c.Text = text Then CType(c, Button).PerformClick() : Return
             Click(c, text)
         Next
+    End Sub
+
+    ''' <summary>Clicks control as a mouse click would.</summary>
+    Public Sub Press(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Lets the mouse button go over control, as at the end of a drag.</summary>
+    Public Sub Release(ByVal control As Control)
+        GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
     End Sub
 
     Public Function [Get](Of T)(ByVal value As Func(Of T)) As T
