@@ -73,7 +73,8 @@ Public Class DSCamCapture
                 files.Sort(StringComparer.Ordinal)
                 If files.Count > 0 Then
                     Using source As Image = Image.FromFile(files(frameNumber Mod files.Count))
-                        g.DrawImage(source, 0, 0, frameSize.Width, frameSize.Height)
+                        ' From the centres of the edge pixels, so no edge is blended with black.
+                        g.DrawImage(source, New RectangleF(PointF.Empty, frameSize), New RectangleF(0.5, 0.5, source.Width - 1, source.Height - 1), GraphicsUnit.Pixel)
                     End Using
                 End If
             End If

@@ -81,6 +81,24 @@ Public Module Ui
         GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
     End Sub
 
+    ''' <summary>For Answering: types path into a file dialog's name box and opens it.</summary>
+    Public Function ChooseFile(ByVal path As String) As Action(Of Form)
+        Return Sub(dialog)
+                   Dim name As ComboBox = Find(Of ComboBox)(dialog).First(Function(c) c.GetType() Is GetType(ComboBox) And c.DropDownStyle = ComboBoxStyle.DropDown)
+                   name.Text = path
+                   Click(dialog, "Open")
+               End Sub
+    End Function
+
+    Public Function Find(Of T As Control)(ByVal parent As Control) As IEnumerable(Of T)
+        Return parent.Controls.OfType(Of T)().Concat(parent.Controls.Cast(Of Control)().SelectMany(Function(c) Find(Of T)(c)))
+    End Function
+
+    ''' <summary>Presses the mouse button over control.</summary>
+    Public Sub Hold(ByVal control As Control)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+    End Sub
+
     Public Function [Get](Of T)(ByVal value As Func(Of T)) As T
         Dim result As T
         Run(Sub() result = value())
