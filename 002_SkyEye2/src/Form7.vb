@@ -555,7 +555,7 @@ Public Class Form7
             Str_Bilder.AppendLine("del skyeyeVideo." & FormatType)
 
             System.IO.File.WriteAllText(dir & "\SubFolder\mencoder2.bat", Str_Bilder.ToString())
-            MyStartInfo = New ProcessStartInfo(dir & "\SubFolder\mencoder2.bat")
+            MyStartInfo = New ProcessStartInfo("cmd", "/c """ & dir & "\SubFolder\mencoder2.bat""")
             MyStartInfo.WindowStyle = ProcessWindowStyle.Hidden
             ' This blocks the UI thread until the batch exits.
             Process.Start(MyStartInfo).WaitForExit()

@@ -438,7 +438,7 @@ Public Class Form8
             Else
                 mencoderBusy = True
                 BackgroundWorkerInterval.ReportProgress(50)
-                Dim psi As New ProcessStartInfo(sOriginalDirectory & "SubFolder\mencoder2.bat")
+                Dim psi As New ProcessStartInfo("cmd", "/c """ & sOriginalDirectory & "SubFolder\mencoder2.bat""")
                 psi.WindowStyle = ProcessWindowStyle.Hidden
                 ' Blocks the worker until the batch file exits, so RunWorkerCompleted fires only
                 ' after mencoder has finished writing the video.
@@ -708,7 +708,7 @@ Public Class Form8
                 Exit Sub
             Else
                 mencoderBusy = True
-                Dim psi As New ProcessStartInfo(sOriginalDirectory & "SubFolder\mencoder2.bat")
+                Dim psi As New ProcessStartInfo("cmd", "/c """ & sOriginalDirectory & "SubFolder\mencoder2.bat""")
                 psi.WindowStyle = ProcessWindowStyle.Hidden
                 Process.Start(psi).WaitForExit()
                 backgroundError = False
