@@ -44,6 +44,7 @@ Public Module Ui
 
     ''' <summary>Runs action on the forms' thread and waits for it.</summary>
     Public Sub Run(ByVal action As Action)
+        If Thread.CurrentThread Is pumpThread Then action() : Return
         Dim failure As Exception = Nothing
         Dim work As New MethodInvoker(Sub()
                                           Try
