@@ -10,19 +10,8 @@ Public Class FtpTests
         servers.Dispose()
     End Sub
 
-    ''' <summary>Starts the program and connects it, through Program Settings, to the FTP host.</summary>
     Private Function Connect(ByVal password As String, Optional ByVal configure As Action = Nothing) As Form1
-        Dim hostName As String = servers.Ftp(host)
-        Dim main As Form1 = SkyEye.Start(configure:=configure)
-        Ui.Run(Sub()
-                   main.ToolStripMenuItemProgramSettings.PerformClick()
-                   Dim settings As Form8 = SkyEye.Forms().Form8
-                   settings.HostnameTextBox.Text = hostName
-                   settings.UsernameTextBox.Text = Servers.User
-                   settings.PasswordTextBox.Text = password
-                   settings.ButtonConnect_To_Web.PerformClick()
-               End Sub)
-        Return main
+        Return servers.Connect(host, password, configure)
     End Function
 
     Private Shared Function Browser() As Form2
@@ -113,5 +102,129 @@ Public Class FtpTests
         Ui.Run(Sub() Browser().SelectButton.PerformClick())
         Dim hostName As String = Ui.Get(Function() SkyEye.Forms().Form8.HostnameTextBox.Text)
         Assert.Equal("ftp://" & hostName & "/sky.jpg", Ui.Get(Function() SkyEye.Forms().Form8.ServerPathTextBox.Text))
+    End Sub
+End Class
+
+Public Class UploadTests
+    Implements IDisposable
+
+    Private ReadOnly servers As New Servers
+    Private ReadOnly host As String = Ui.Scratch("host")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        servers.Dispose()
+    End Sub
+
+    ''' <summary>Connects with upload on, the host path named "sky", and the plain camera running a sequence.</summary>
+    Private Function StartUploading(Optional ByVal configure As Action = Nothing) As Form1
+        SkyEye.Frames(120)
+        Dim main As Form1 = servers.Connect(host, Servers.Secret, Sub()
+                                                                      SkyEye_2.My.Settings.uploadOn_ = True
+                                                                      SkyEye_2.My.Settings.ul_filename = "sky"
+                                                                      SkyEye_2.My.Settings.interval_value = 1
+                                                                      If configure IsNot Nothing Then configure()
+                                                                  End Sub)
+        SkyEye.Connect(main, 1)
+        Return main
+    End Function
+
+    <Fact>
+    Public Sub EachFinishedFrameGoesToTheSelectedPath()
+        Dim main As Form1 = StartUploading()
+        Dim sky As String = IO.Path.Combine(host, "sky.jpg")
+        Ui.Run(Sub() main.Button_StartSequence.PerformClick())
+        Assert.True(Ui.WaitFor(Function() main.MovieProgressBar.Value = 100, 30))
+        Assert.True(Ui.WaitFor(Function() File.Exists(sky) AndAlso main.MovieProgressBar.Value = 0))
+        Ui.Run(Sub() main.btnStop.PerformClick())
+        Assert.Equal({"Connected", "Connected"}, Ui.Get(Function() {main.WebserverResponseLabel.Text, SkyEye.Forms().Form2.ServerResponseLabel.Text}))
+        Dim uploaded As Byte() = File.ReadAllBytes(sky)
+        Assert.Contains(Directory.GetFiles(SkyEye.DayFolder(), "*.jpg"), Function(f) File.ReadAllBytes(f).SequenceEqual(uploaded))
+    End Sub
+
+    <Fact>
+    Public Sub APausedSequenceUploadsTheUsersPlaceholderOrTheLogo()
+        Dim mine As String = IO.Path.Combine(Ui.Scratch("mine"), "mine.png")
+        Using image As New Bitmap(40, 30), g As Graphics = Graphics.FromImage(image)
+            g.Clear(Color.Orange)
+            image.Save(mine, Imaging.ImageFormat.Png)
+        End Using
+        Dim main As Form1 = StartUploading(Sub()
+                                               SkyEye_2.My.Settings.rBtnNighttime = True
+                                               SkyEye_2.My.Settings.rbtndaynight_ = False
+                                               SkyEye_2.My.Settings.placeholder = mine
+                                           End Sub)
+        Form8.sunRise = Now.AddHours(-1)
+        Form8.sunSet = Now.AddHours(2)
+        Ui.Run(Sub() main.Button_StartSequence.PerformClick())
+        Assert.True(Ui.WaitFor(Function() main.Button_StartSequence.Text = "Paused"))
+        Ui.Run(Sub() main.TimerPlaceHolderDelay.Interval = 100)
+        Dim sky As String = IO.Path.Combine(host, "sky.jpg")
+        Assert.True(Ui.WaitFor(Function() main.placeholderUploaded And Not SkyEye.Forms().Form2.BackgroundWorkerIntervaUpload.IsBusy))
+        Assert.True(Ui.WaitFor(Function() File.Exists(sky) AndAlso File.ReadAllBytes(sky).SequenceEqual(File.ReadAllBytes(IO.Path.Combine(SkyEye.DayFolder(), "image.jpg")))))
+        Using uploaded As New Bitmap(sky)
+            Assert.Equal(New Size(40, 30), uploaded.Size)
+        End Using
+
+        ' Without an image of the user's, the logo.
+        Ui.Run(Sub()
+                   SkyEye_2.My.Settings.placeholder = ""
+                   main.UploadPlaceholder()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Not SkyEye.Forms().Form2.BackgroundWorkerIntervaUpload.IsBusy AndAlso File.ReadAllBytes(sky).SequenceEqual(File.ReadAllBytes(IO.Path.Combine(SkyEye.Documents, "SkyEyeII_logo_1.jpg")))))
+    End Sub
+
+    <Fact>
+    Public Sub ARefusedUploadShowsNetworkError()
+        Dim main As Form1 = StartUploading()
+        Ui.Run(Sub()
+                   SkyEye.Forms().Form8.ServerPathTextBox.Text = SkyEye.Forms().Form8.ServerPathTextBox.Text.Replace("/sky.jpg", "/missing/sky.jpg")
+                   main.Button_StartSequence.PerformClick()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() main.WebserverResponseLabel.Text = "Network Error", 30))
+        Ui.Run(Sub() main.btnStop.PerformClick())
+        Assert.Equal("Network Error", Ui.Get(Function() SkyEye.Forms().Form8.WebserverResponseLabel.Text))
+    End Sub
+End Class
+
+Public Class FetchTests
+    Implements IDisposable
+
+    Private ReadOnly servers As New Servers
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        servers.Dispose()
+    End Sub
+
+    Private Shared Function SunLabels(ByVal latitude As Double, ByVal longitude As Double) As String()
+        Dim sun As New Astronomy.SunCalculator(longitude, latitude, 0, False)
+        Return {latitude.ToString, longitude.ToString, "Sunrise: " & sun.CalculateSunRise(Today).ToShortTimeString, "Sunset: " & sun.CalculateSunSet(Today).ToShortTimeString}
+    End Function
+
+    Private Shared Function Shown(ByVal settings As Form8) As String()
+        Return Ui.Get(Function() {settings.tboxLat.Text, settings.tBoxLong.Text, settings.lblSunrise.Text, settings.lblSunset.Text})
+    End Function
+
+    <Fact>
+    Public Sub FetchFillsTheCoordinatesAndSunTimesFromTheService()
+        servers.Geolocation()
+        Dim main As Form1 = SkyEye.Start()
+        Ui.Run(Sub()
+                   main.ToolStripMenuItemProgramSettings.PerformClick()
+                   SkyEye.Forms().Form8.btnFetch.PerformClick()
+               End Sub)
+        Assert.Equal(SunLabels(51.5074, -0.1278), Shown(Ui.Get(Function() SkyEye.Forms().Form8)))
+    End Sub
+
+    <Fact>
+    Public Sub FetchWithTheServiceDownKeepsTheBoxesAndRecalculates()
+        Dim main As Form1 = SkyEye.Start()
+        Dim settings As Form8 = Ui.Get(Function() SkyEye.Forms().Form8)
+        Ui.Run(Sub()
+                   main.ToolStripMenuItemProgramSettings.PerformClick()
+                   settings.tboxLat.Text = "48.85"
+                   settings.tBoxLong.Text = "2.35"
+                   settings.btnFetch.PerformClick()
+               End Sub)
+        Assert.Equal(SunLabels(48.85, 2.35), Shown(settings))
     End Sub
 End Class

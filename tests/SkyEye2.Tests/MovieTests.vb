@@ -2,6 +2,14 @@ Imports SkyEye_2
 Imports System.Drawing.Imaging
 
 Public Class MovieTests
+    Implements IDisposable
+
+    Private ReadOnly servers As New Servers
+    Private ReadOnly host As String = Ui.Scratch("host")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        servers.Dispose()
+    End Sub
     ''' <summary>Writes frames "image 0.jpg" ... into folder, each last written at the given time.</summary>
     Friend Shared Sub Jpegs(ByVal folder As String, ByVal count As Integer, ByVal written As Date)
         Directory.CreateDirectory(folder)
@@ -46,14 +54,16 @@ Public Class MovieTests
     End Sub
 
     <Fact>
-    Public Sub IntervalMovieIsMadeFromTheLastFramesAndItsRenderTimeShown()
+    Public Sub IntervalMovieIsMadeFromTheLastFramesUploadedAndItsRenderTimeShown()
         SkyEye.Frames(90)
-        Dim main As Form1 = SkyEye.Start(configure:=Sub()
-                                                        SkyEye_2.My.Settings.intervalMovie = True
-                                                        SkyEye_2.My.Settings.intValue = 15
-                                                        SkyEye_2.My.Settings.fcValue = 10
-                                                        SkyEye_2.My.Settings.interval_value = 60
-                                                    End Sub)
+        Dim main As Form1 = servers.Connect(host, Servers.Secret, Sub()
+                                                                      SkyEye_2.My.Settings.uploadOn_ = True
+                                                                      SkyEye_2.My.Settings.ul_filename = "sky"
+                                                                      SkyEye_2.My.Settings.intervalMovie = True
+                                                                      SkyEye_2.My.Settings.intValue = 15
+                                                                      SkyEye_2.My.Settings.fcValue = 10
+                                                                      SkyEye_2.My.Settings.interval_value = 60
+                                                                  End Sub)
         Jpegs(SkyEye.DayFolder(), 12, Now)
         SkyEye.Connect(main, 1)
         Ui.Run(Sub() main.Button_StartSequence.PerformClick())
@@ -66,17 +76,21 @@ Public Class MovieTests
         Assert.True(New FileInfo(movie).Length > 1000)
         Assert.Matches("^[0-9.]+ sec\.$", Ui.Get(Function() SkyEye.Forms().Form6.lblRender.Text))
         Ui.Run(Sub() main.btnStop.PerformClick())
+        ' Uploaded beside the frames' name, as sky.mp4.
+        Assert.True(Ui.WaitFor(Function() File.Exists(IO.Path.Combine(host, "sky.mp4")) AndAlso File.ReadAllBytes(IO.Path.Combine(host, "sky.mp4")).SequenceEqual(File.ReadAllBytes(movie))))
     End Sub
 
     <Fact>
-    Public Sub NightMovieIsMadeFromLastNightsFrames()
+    Public Sub NightMovieIsMadeFromLastNightsFramesAndUploaded()
         SkyEye.Frames(90)
-        Dim main As Form1 = SkyEye.Start(configure:=Sub()
-                                                        SkyEye_2.My.Settings.rBtnNighttime = True
-                                                        SkyEye_2.My.Settings.rbtndaynight_ = False
-                                                        SkyEye_2.My.Settings.ntMovie = True
-                                                        SkyEye_2.My.Settings.interval_value = 1
-                                                    End Sub)
+        Dim main As Form1 = servers.Connect(host, Servers.Secret, Sub()
+                                                                      SkyEye_2.My.Settings.uploadOn_ = True
+                                                                      SkyEye_2.My.Settings.ul_filename = "sky"
+                                                                      SkyEye_2.My.Settings.rBtnNighttime = True
+                                                                      SkyEye_2.My.Settings.rbtndaynight_ = False
+                                                                      SkyEye_2.My.Settings.ntMovie = True
+                                                                      SkyEye_2.My.Settings.interval_value = 1
+                                                                  End Sub)
         Form8.sunRise = Now.AddHours(-1)
         Form8.sunSet = Now.AddHours(2)
         Dim yesterday As String = IO.Path.Combine(SkyEye_2.My.Settings.imageFileFolder, Format(Now.AddDays(-1), "MM-dd-yyyy"))
@@ -97,5 +111,7 @@ Public Class MovieTests
         Dim used As String() = File.ReadAllLines(IO.Path.Combine(SkyEye.DayFolder(), "SubFolder", "list.txt")).Select(Function(l) l.Replace("\", "/")).ToArray()
         Assert.Equal({3, 4, 5}, used.Where(Function(l) l.Contains(Format(Now.AddDays(-1), "MM-dd-yyyy"))).Select(Function(l) CInt(l.Split(" "c).Last().Split("."c)(0))).ToArray())
         Assert.Contains(used, Function(l) l.EndsWith("/" & Format(Now, "MM-dd-yyyy") & "/image 1.jpg"))
+        ' Uploaded beside the frames' name, as anomaly.mp4.
+        Assert.True(Ui.WaitFor(Function() File.Exists(IO.Path.Combine(host, "anomaly.mp4")) AndAlso File.ReadAllBytes(IO.Path.Combine(host, "anomaly.mp4")).SequenceEqual(File.ReadAllBytes(movie))))
     End Sub
 End Class

@@ -18,12 +18,32 @@ Friend Class Servers
         Return "127.0.0.1:" & port
     End Function
 
+    ''' <summary>Serves folder and starts the program connected to it through Program Settings.</summary>
+    Friend Function Connect(ByVal folder As String, ByVal password As String, Optional ByVal configure As Action = Nothing) As SkyEye_2.Form1
+        Dim hostName As String = Ftp(folder)
+        Dim main As SkyEye_2.Form1 = SkyEye.Start(configure:=configure)
+        Ui.Run(Sub()
+                   main.ToolStripMenuItemProgramSettings.PerformClick()
+                   Dim settings As SkyEye_2.Form8 = SkyEye.Forms().Form8
+                   settings.HostnameTextBox.Text = hostName
+                   settings.UsernameTextBox.Text = User
+                   settings.PasswordTextBox.Text = password
+                   settings.ButtonConnect_To_Web.PerformClick()
+               End Sub)
+        Return main
+    End Function
+
     Friend Sub Geolocation()
         Start("mono", """" & Ui.RepoPath("stubs", "GeolocationStandIn", "bin", "Debug", "net48", "GeolocationStandIn.exe") & """ " & GeolocationPort, GeolocationPort)
     End Sub
 
     Private Sub Start(ByVal program As String, ByVal arguments As String, ByVal port As Integer)
-        running.Add(Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardError = True}))
+        ' Its log is read as it comes, so that a full pipe never stops it, and kept beside the run's HOME.
+        Dim server As Process = Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardError = True, .WorkingDirectory = Path.GetTempPath()})
+        Dim log As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "server-" & port & ".log")
+        AddHandler server.ErrorDataReceived, Sub(sender, e) If e.Data IsNot Nothing Then SyncLock running : File.AppendAllText(log, e.Data & vbLf) : End SyncLock
+        server.BeginErrorReadLine()
+        running.Add(server)
         Assert.True(Ui.WaitFor(Function()
                                    Try
                                        Using client As New TcpClient("127.0.0.1", port)
@@ -35,11 +55,17 @@ Friend Class Servers
                                End Function), program & " did not start")
     End Sub
 
+    Private Shared ReadOnly usedPorts As New HashSet(Of Integer)
+
+    ''' <summary>A free port not used before in this run: the program keeps connections to a host
+    ''' and port open, as one process does, and those of an earlier server are gone.</summary>
     Private Shared Function FreePort() As Integer
-        Dim probe As New TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        FreePort = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
+        Do
+            Dim probe As New TcpListener(Net.IPAddress.Loopback, 0)
+            probe.Start()
+            FreePort = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+            probe.Stop()
+        Loop Until usedPorts.Add(FreePort)
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose

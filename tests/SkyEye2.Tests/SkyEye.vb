@@ -18,6 +18,9 @@ Friend Module SkyEye
     ''' </summary>
     Friend Function Start(Optional ByVal keepSettings As Boolean = False, Optional ByVal configure As Action = Nothing) As Form1
         Return Ui.Get(Function()
+                          ' Started from a folder that exists, as from its own start: the movies leave the
+                          ' current folder where they worked, and remove that.
+                          Environment.CurrentDirectory = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
                           Dim all As Object = Forms()
                           For Each p In all.GetType().GetProperties()
                               If p.CanWrite Then p.SetValue(all, Nothing)
