@@ -12,15 +12,19 @@ Public Module Ui
     Private pumpThread As Thread
 
     Private Function Pump() As Form
-        ' Application.Exit, as the programs call it, ends this thread's loop too: then start anew.
-        If pumpForm Is Nothing OrElse pumpForm.IsDisposed OrElse Not pumpThread.IsAlive Then
+        If pumpThread Is Nothing Then
             Dim ready As New ManualResetEvent(False)
+            ' Application.Exit, as the programs call it, ends this thread's loop: it starts another on
+            ' the same thread, since Mono's Windows Forms posts every thread's completions (background
+            ' workers') to the first thread that made a control.
             pumpThread = New Thread(Sub()
-                                    pumpForm = New Form
-                                    Dim h = pumpForm.Handle
-                                    ready.Set()
-                                    Application.Run()
-                                End Sub)
+                                        pumpForm = New Form
+                                        Dim h = pumpForm.Handle
+                                        ready.Set()
+                                        Do
+                                            Application.Run()
+                                        Loop
+                                    End Sub)
             pumpThread.IsBackground = True
             pumpThread.SetApartmentState(ApartmentState.STA)
             pumpThread.Start()
@@ -53,14 +57,7 @@ Public Module Ui
                                               failure = ex
                                           End Try
                                       End Sub)
-        ' A loop that Application.Exit has ended takes no more work: then it goes to a new one.
-        Do
-            Dim form As Form = Pump(), thread As Thread = pumpThread
-            Dim result As IAsyncResult = form.BeginInvoke(work)
-            Do Until result.AsyncWaitHandle.WaitOne(100) Or Not thread.IsAlive
-            Loop
-            If result.IsCompleted Then Exit Do
-        Loop
+        Pump().Invoke(work)
         If failure IsNot Nothing Then Throw New Exception("On the forms' thread: " & failure.Message, failure)
     End Sub
 
