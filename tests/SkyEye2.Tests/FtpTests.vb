@@ -1,14 +1,7 @@
 Imports SkyEye_2
 
 Public Class FtpTests
-    Implements IDisposable
-
-    Private ReadOnly servers As New Servers
-    Private ReadOnly host As String = Ui.Scratch("host")
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        servers.Dispose()
-    End Sub
+    Inherits WithServers
 
     Private Function Connect(ByVal password As String, Optional ByVal configure As Action = Nothing) As Form1
         Return servers.Connect(host, password, configure)
@@ -106,14 +99,7 @@ Public Class FtpTests
 End Class
 
 Public Class UploadTests
-    Implements IDisposable
-
-    Private ReadOnly servers As New Servers
-    Private ReadOnly host As String = Ui.Scratch("host")
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        servers.Dispose()
-    End Sub
+    Inherits WithServers
 
     ''' <summary>Connects with upload on, the host path named "sky", and the plain camera running a sequence.</summary>
     Private Function StartUploading(Optional ByVal configure As Action = Nothing) As Form1
@@ -187,13 +173,7 @@ Public Class UploadTests
 End Class
 
 Public Class FetchTests
-    Implements IDisposable
-
-    Private ReadOnly servers As New Servers
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        servers.Dispose()
-    End Sub
+    Inherits WithServers
 
     Private Shared Function SunLabels(ByVal latitude As Double, ByVal longitude As Double) As String()
         Dim sun As New Astronomy.SunCalculator(longitude, latitude, 0, False)

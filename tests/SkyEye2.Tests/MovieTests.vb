@@ -2,14 +2,7 @@ Imports SkyEye_2
 Imports System.Drawing.Imaging
 
 Public Class MovieTests
-    Implements IDisposable
-
-    Private ReadOnly servers As New Servers
-    Private ReadOnly host As String = Ui.Scratch("host")
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        servers.Dispose()
-    End Sub
+    Inherits WithServers
     ''' <summary>Writes frames "image 0.jpg" ... into folder, each last written at the given time.</summary>
     Friend Shared Sub Jpegs(ByVal folder As String, ByVal count As Integer, ByVal written As Date)
         Directory.CreateDirectory(folder)

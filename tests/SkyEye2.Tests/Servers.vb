@@ -76,3 +76,15 @@ Friend Class Servers
         running.Clear()
     End Sub
 End Class
+
+''' <summary>Tests that start servers, a scratch folder for an FTP host, and stop them after each test.</summary>
+Public MustInherit Class WithServers
+    Implements IDisposable
+
+    Friend ReadOnly servers As New Servers
+    Friend ReadOnly host As String = Ui.Scratch("host")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        servers.Dispose()
+    End Sub
+End Class
