@@ -9,9 +9,11 @@ Public Class Form14
 
     ''' <summary>
     ''' Closing the preview hands the video back to the main window: the camera is stopped, released
-    ''' and reconnected to the main picture box's handle and size.
+    ''' and reconnected to the main picture box's handle and size. When the program exits, the main
+    ''' window is already closed and nothing is handed back.
     ''' </summary>
     Private Sub Form14_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         ' The frame-size list order must match the FrameSizes enum, because its index is cast
         ' straight to it.
         Dim myFrameSize As DSCamCapture.FrameSizes = Form1.ComboBox_FrameSize.SelectedIndex

@@ -89,6 +89,16 @@ Public Class CameraTests
         Assert.True(Ui.WaitFor(Function() Shows(preview.PictureBox1, Color.White)))
         Ui.Run(Sub() preview.Close())
         Assert.True(Ui.WaitFor(Function() Shows(main.PictureBox1, Color.White)))
+        ' Exit with the preview open closes both windows, makes no main window anew and saves the settings.
+        Ui.Run(Sub() main.ToolStripButtonZoomPreview.PerformClick())
+        preview = Ui.Get(Function() SkyEye.Forms().Form14)
+        Ui.Run(Sub() main.ExitToolStripMenuItem.PerformClick())
+        Assert.Equal({True, True}, Ui.Get(Function() {main.IsDisposed, preview.IsDisposed}))
+        Assert.Same(main, Ui.Get(Function() SkyEye.Forms().m_Form1))
+        Assert.Equal(1, Ui.Get(Function()
+                                   SkyEye_2.My.Settings.Reload()
+                                   Return SkyEye_2.My.Settings.camNameIndex
+                               End Function))
     End Sub
 
     ''' <summary>Whether the screen shows that color at the middle of box.</summary>
