@@ -659,8 +659,8 @@ Partial Public Class Form1
             WriteErrorLog()
         End Try
 
-        ' Only interval runs restart the sequence timer; a snapshot leaves it off.
-        If isSnapshot = False Then Timer_Sequence.Enabled = True
+        ' Only a running sequence restarts its timer; a snapshot or a stopped sequence leaves it off.
+        If isSnapshot = False And sequenceRunning Then Timer_Sequence.Enabled = True
 
         PauseMode()
 

@@ -54,6 +54,24 @@ Public Class FramesTests
     End Sub
 
     <Fact>
+    Public Sub SequenceStoppedWhileItsFrameIsProcessedTakesNoFurtherFrame()
+        SkyEye.Frames(60)
+        Dim main As Form1 = SkyEye.Start(configure:=Sub() SkyEye_2.My.Settings.interval_value = 1)
+        SkyEye.Connect(main, 1)
+        Ui.Run(Sub() main.Button_StartSequence.PerformClick())
+        ' Stop is clicked once the frame is captured, before its JPEG is written.
+        Assert.True(Ui.WaitFor(Function()
+                                   If Not main.TimerSnapshotDelay.Enabled Then Return False
+                                   main.btnStop.PerformClick()
+                                   Return True
+                               End Function))
+        Dim day As String = SkyEye.DayFolder()
+        Assert.True(Ui.WaitFor(Function() File.Exists(IO.Path.Combine(day, "image 0.jpg"))))
+        Threading.Thread.Sleep(2500)
+        Assert.Equal({"False", "False"}, Ui.Get(Function() {main.Timer_Sequence.Enabled.ToString, File.Exists(IO.Path.Combine(day, "image 1.jpg")).ToString}))
+    End Sub
+
+    <Fact>
     Public Sub TakeDarkFrameSavesItSetsThePedestalAndSubtractsItFromFrames()
         SkyEye.Frames(12)
         File.Delete(IO.Path.Combine(SkyEye.Documents, "DarkFrame.bmp"))
