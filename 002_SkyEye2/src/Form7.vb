@@ -264,7 +264,7 @@ Public Class Form7
             Filenumber = Filenumber + 1
             PathString = dir & "\" & FilenameOnly & Filenumber & ImageFormatType
 
-            If Filenumber >= MaxFileNumber - 1 Then
+            If Filenumber >= MaxFileNumber Then
                 Filenumber = MaxFileNumber
                 Exit Sub
             End If
@@ -377,9 +377,9 @@ Public Class Form7
     Public Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
         Try
             Dim dir As String = System.IO.Path.GetDirectoryName(PathString)
+            Filenumber = TrackBar1.Value
             PathString = dir & "\" & FilenameOnly & Filenumber & ImageFormatType
             PictureBox1.Load(IO.Path.GetFullPath(PathString))
-            Filenumber = TrackBar1.Value
             FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
             If Filenumber >= MaxFileNumber Then
                 Filenumber = MaxFileNumber - 1

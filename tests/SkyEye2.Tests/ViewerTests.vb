@@ -66,7 +66,16 @@ Public Class ViewerTests
                    viewer.TrackBar1.Value = 2
                    GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(viewer.TrackBar1, {EventArgs.Empty})
                End Sub)
-        Assert.Equal({"Frame Number: 2", "2"}, {Frame(viewer), Ui.Get(Function() viewer.Filenumber.ToString)})
+        Assert.Equal({"Frame Number: 2", "2", "image 2.jpg"}, {Frame(viewer), Ui.Get(Function() viewer.Filenumber.ToString), IO.Path.GetFileName(Ui.Get(Function() viewer.PictureBox1.ImageLocation))})
+        ' Stepping from the second-last frame shows the last; one more step stays there.
+        Ui.Run(Sub()
+                   viewer.TextBox1.Text = "4"
+                   viewer.Go_To.PerformClick()
+                   viewer.Forward.PerformClick()
+               End Sub)
+        Assert.Equal({"Frame Number: 5", "image 5.jpg"}, {Frame(viewer), IO.Path.GetFileName(Ui.Get(Function() viewer.PictureBox1.ImageLocation))})
+        Ui.Run(Sub() viewer.Forward.PerformClick())
+        Assert.Equal({"Frame Number: 5", "image 5.jpg"}, {Frame(viewer), IO.Path.GetFileName(Ui.Get(Function() viewer.PictureBox1.ImageLocation))})
     End Sub
 
     <Fact>
