@@ -34,9 +34,6 @@ Partial Public Class Form1
             Try
                 'Create string of available devices
                 ComboBox_Devices.Items.AddRange(cam.GetCaptureDevices())
-                ' An index from settings that is out of range throws here, so the frame-size list
-                ' below is never filled; the inner Catch only logs this and loading continues.
-                ComboBox_Devices.SelectedIndex = My.Settings.camNameIndex
 
                 'Create string of available frame sizes
                 For Each ftSize As String In [Enum].GetNames(GetType(DSCamCapture.FrameSizes))
@@ -45,6 +42,9 @@ Partial Public Class Form1
                     ComboBox_FrameSize.Items.Add(ftSize.Replace("s", ""))
                 Next
                 ComboBox_FrameSize.SelectedIndex = My.Settings.camResIndex
+                ' Selected last: a saved index past the devices present (camera unplugged) throws
+                ' and is logged, with the frame sizes already in place for a later connect.
+                ComboBox_Devices.SelectedIndex = My.Settings.camNameIndex
 
             Catch ex As Exception
                 ErrorMessage = ex.ToString
@@ -74,8 +74,8 @@ Partial Public Class Form1
             prevDate = dsDate
             dsDate = Format(Now, "MM-dd-yyyy")
 
-            ' An empty saved folder opens the dialog. Cancelling it leaves SelectedPath at the old
-            ' topFolder value.
+            ' An empty saved folder opens the dialog. Cancelling it leaves topFolder empty, and no
+            ' day folder is made until one is chosen.
             If My.Settings.imageFileFolder <> "" Then
                 topFolder = My.Settings.imageFileFolder
             Else
@@ -84,11 +84,11 @@ Partial Public Class Form1
 
             ' FileFolderName is the same in both branches and always ends with a backslash, so
             ' file names can be appended directly.
-            If My.Computer.FileSystem.DirectoryExists(topFolder & "\" & dsDate) = False Then
+            If topFolder <> "" And My.Computer.FileSystem.DirectoryExists(topFolder & "\" & dsDate) = False Then
 
                 My.Computer.FileSystem.CreateDirectory(topFolder & "\" & dsDate)
                 FileFolderName = topFolder & "\" & dsDate & "\"
-            Else
+            ElseIf topFolder <> "" Then
                 FileFolderName = topFolder & "\" & dsDate & "\"
             End If
 
@@ -166,10 +166,13 @@ Partial Public Class Form1
 
         FolderBrowserDialog1.SelectedPath = topFolder '<-- Set path
         FolderBrowserDialog1.Description = "Please select a folder to save image files in."
-        FolderBrowserDialog1.ShowDialog()
+        ' Cancel keeps the folder in use.
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' This is set after ShowDialog, so it only affects the next time the dialog is shown.
         FolderBrowserDialog1.ShowNewFolderButton = True '<-- Make sure users are allowed to select "Create New Folder"
         topFolder = FolderBrowserDialog1.SelectedPath
+        ' Frames go to the chosen folder from now on.
+        FileFolderName = topFolder & "\" & dsDate & "\"
         ' The sequence button is enabled only when a DF camera is already connected.
         If TISCamConnected = True Then
             Button_StartSequence.Enabled = True
@@ -206,8 +209,8 @@ Partial Public Class Form1
     Public Sub ConnectToCamera()
         Try
             ' The counter alternates the button's meaning: 1 means connect, and 2 takes the Else
-            ' branch, disconnects and resets to 0. A failed first connect leaves it at 1, so the
-            ' next click goes down the reset path.
+            ' branch, disconnects and resets to 0. A failed connect resets it to 0, so the next
+            ' click connects again.
             camConnectToggle = camConnectToggle + 1
 
             Button_Connect.Text = "Connecting"
@@ -217,9 +220,8 @@ Partial Public Class Form1
             ' The list index is cast straight to the enum. This is correct only while the list
             ' keeps GetNames order and the enum values run 0, 1, 2… with no gaps.
             selectedFrameSize = CType(nOffset, DSCamCapture.FrameSizes)
-            ' With "And", both sides are evaluated, so ConnectToDevice runs on every call,
-            ' including the disconnect click when the counter is 2.
-            If cam.ConnectToDevice(ComboBox_Devices.SelectedIndex, 5, PictureBox1.ClientSize, selectedFrameSize, PictureBox1.Handle) And camConnectToggle = 1 Then
+            ' AndAlso connects only when the counter is 1, never on the disconnect click.
+            If camConnectToggle = 1 AndAlso cam.ConnectToDevice(ComboBox_Devices.SelectedIndex, 5, PictureBox1.ClientSize, selectedFrameSize, PictureBox1.Handle) Then
                 ' A device name containing "DF" takes the branch with gain, exposure and
                 ' dark-frame controls; any other name takes the plain branch below.
                 If ComboBox_Devices.Text.Contains("DF") = True Then
@@ -310,6 +312,13 @@ Partial Public Class Form1
 
                 If camConnectToggle = 2 Then
                     camConnectToggle = 0
+                    ' The camera is stopped and released, as the zoom preview does before it
+                    ' reconnects, and neither camera counts as connected any more.
+                    cam.Pause()
+                    cam.Dispose()
+                    TISCamConnected = False
+                    otherCamConnected = False
+                    Form8.btnDarkFrame.Enabled = False
                     TimerIdle.Enabled = False
                     Button_StartSequence.Enabled = False
                     Button_Connect.Text = "Connect"
@@ -319,7 +328,9 @@ Partial Public Class Form1
                     ComboBox_Devices.Enabled = True
                     ComboBox_FrameSize.Enabled = True
                 End If
-                ' After a disconnect, the dark-frame button stays enabled while the DF flag is
+                ' A connect the device refused leaves the button ready to try again.
+                If camConnectToggle = 1 Then camConnectToggle = 0 : Button_Connect.Text = "Connect"
+                ' After a failed connect, the dark-frame button stays enabled while the DF flag is
                 ' still set.
                 If TISCamConnected = True Then
                     Form8.btnDarkFrame.Enabled = True

@@ -19,7 +19,8 @@ Partial Public Class Form1
         TimerDuskDawn.Interval = 60000
         TimerDuskDawn.Enabled = True
         StartSequence()
-        Button_StartSequence.Enabled = False
+        ' Left enabled when StartSequence returned without starting (no folder yet), for a retry.
+        If sequenceRunning Then Button_StartSequence.Enabled = False
     End Sub
 
     Sub StartSequence()
@@ -102,13 +103,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Captures one frame outside the sequence. isSnapshot stops TextImage from restarting
-    ''' Timer_Sequence.
+    ''' Captures one frame outside the sequence. Unless a sequence is running, isSnapshot stops
+    ''' TextImage from restarting Timer_Sequence for this frame; TextImage clears it again.
     ''' </summary>
     Sub SnapShot()
 
         Try
-            isSnapshot = True
+            isSnapshot = Not sequenceRunning
             If topFolder = "" Then FolderDialog() : FirstSnapshot = True : Button_StartSequence.Enabled = True
             Save_Image()
             Button_StartSequence.Enabled = True
@@ -221,6 +222,8 @@ Partial Public Class Form1
                 result = MessageBox.Show(msg, title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 FolderDialog()
+                ' Cancelled: no folder, so no frame is taken.
+                If topFolder = "" Then Exit Sub
             End If
 
             If Not My.Computer.FileSystem.DirectoryExists(topFolder & "\" & dsDate & "\") Then My.Computer.FileSystem.CreateDirectory(topFolder & "\" & dsDate & "\")
@@ -285,10 +288,9 @@ Partial Public Class Form1
             ' pass for the remaining folders.
             Try
 
-                ' The cleanup runs only when the short time string falls between these two
-                ' strings. This is a string comparison, so it depends on the culture's short time
-                ' format.
-                If (Now.ToShortTimeString > "12:00 AM" And Now.ToShortTimeString < "12:02 AM" And dr = False) Then
+                ' The cleanup runs only when the short time string reads 12:01 AM, the minute after
+                ' midnight, so it depends on the culture's short time format.
+                If (Now.ToShortTimeString = "12:01 AM" And dr = False) Then
 
                     dr = True
                     Form8.anomalyMovieCompleted = False
@@ -457,9 +459,9 @@ Partial Public Class Form1
                 If TISCamConnected Then
                     ' Not a subtraction: wherever the dark frame byte exceeds the pedestal, the
                     ' output byte is copied from the output byte just before it. With a pedestal
-                    ' of 20, dark bytes of 21 and up trigger the copy. Without a TIS camera, bytes
-                    ' pass through unchanged.
-                    If bitmapDarkRGB(cnt) >= PedestalValue + 1 Then
+                    ' of 20, dark bytes of 21 and up trigger the copy. The first byte has none
+                    ' before it and passes unchanged, as do all bytes without a TIS camera.
+                    If bitmapDarkRGB(cnt) >= PedestalValue + 1 And cnt > 0 Then
                         newBmapRGB(cnt) = newBmapRGB(cnt - 1)
                     Else
                         newBmapRGB(cnt) = BitmapRGB(cnt)
@@ -486,6 +488,8 @@ Partial Public Class Form1
             newBmap = clonenewBmap
 
             cloneDarkBitmap.Dispose()
+            ' Releases the dark frame file, which is read anew for every frame.
+            DarkBitmap.Dispose()
             cloneBitmap.Dispose()
             GC.Collect()
         Catch ex As Exception
@@ -630,7 +634,10 @@ Partial Public Class Form1
             bmap.Dispose()
 
         Catch ex As Exception
-
+            ErrorMessage = ex.ToString
+            ErrorSub = "TextImage"
+            WriteErrorLog()
+            If bmap IsNot Nothing Then bmap.Dispose()
         End Try
 
         GC.Collect()
@@ -660,7 +667,9 @@ Partial Public Class Form1
         End Try
 
         ' Only a running sequence restarts its timer; a snapshot or a stopped sequence leaves it off.
+        ' The snapshot flag holds for one frame, so a sequence running meanwhile goes on.
         If isSnapshot = False And sequenceRunning Then Timer_Sequence.Enabled = True
+        isSnapshot = False
 
         PauseMode()
 

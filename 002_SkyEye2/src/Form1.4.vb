@@ -121,6 +121,8 @@ Partial Public Class Form1
             End If
 
          End Using
+         myFont.Dispose()
+         dataSolidBrush.Dispose()
          Form6.lblADU.Text = ADU_Average.ToString
 
       Catch ex As Exception
@@ -325,6 +327,7 @@ Partial Public Class Form1
          Dim phFilename As String = FileFolderName & "\" & ImageName & ".jpg"
 
          BitmapPH.Save(IO.Path.GetFullPath(phFilename), System.Drawing.Imaging.ImageFormat.Jpeg)
+         BitmapPH.Dispose()
          FileUploadName = phFilename
          Form2.UploadFile = FileUploadName
          Form2.TargetPath = Form8.ServerPathTextBox.Text
@@ -438,10 +441,9 @@ Partial Public Class Form1
             If countLines > 100 Then
                Dim logFile As New List(Of String)
                logFile = System.IO.File.ReadAllLines(filename).ToList ' copies the error lines to a list
-               ' Only one line is removed per call, while each entry adds at least two because of
-               ' the trailing blank line.
-               logFile.RemoveRange(0, 1) ' removes the 1st line in the list
-               System.IO.File.WriteAllLines(filename, logFile.ToArray) ' writes the error file except line one
+               ' The oldest lines are removed down to 100, as each entry adds at least two.
+               logFile.RemoveRange(0, countLines - 100) ' removes the lines past the newest 100
+               System.IO.File.WriteAllLines(filename, logFile.ToArray) ' writes the newest 100 lines
 
             End If
          End If
@@ -548,7 +550,6 @@ Partial Public Class Form1
             End If
          Else
             _gainAuto.Switch = False
-            myExposureValue = _exposureValue.Value
          End If
 
          If checkBoxExposure.Checked = False Then
@@ -558,6 +559,8 @@ Partial Public Class Form1
             Else
                _exposureValue.Value = trackBarExposure.Value
             End If
+            ' The manual exposure, as now set, is what the stamp and the progress bar show.
+            myExposureValue = _exposureValue.Value
 
          End If
 

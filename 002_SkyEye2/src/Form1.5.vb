@@ -577,7 +577,7 @@ Partial Public Class Form1
 
     Private Sub SaveToolStripButton_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.MouseEnter
         Try
-            tooltip2 = New ToolTip()
+            If tooltip2 Is Nothing Then tooltip2 = New ToolTip()
 
             tooltip2.IsBalloon = False
             tooltip2.InitialDelay = 75
@@ -586,7 +586,7 @@ Partial Public Class Form1
             ' prompt.
             If FileFolderName <> "" Then
                 ' The tip is shown 10 pixels left of the button's centre, 45 pixels down, for 5
-                ' seconds. A new ToolTip is created on every hover.
+                ' seconds. The same ToolTip serves every hover.
                 tooltip2.Show(FileFolderName, ToolStrip1, New Point((SaveToolStripButton.Width / 2) - 20 + 10, 45), 5000)
 
             Else

@@ -18,15 +18,23 @@ Public Class CameraTests
         Assert.Equal("Disconnect", Ui.Get(Function() main.Button_Connect.Text))
         Ui.Run(Sub() main.Button_Connect.PerformClick())
         Assert.Equal({"Connect", "True", "False"}, Ui.Get(Function() {main.Button_Connect.Text, main.ComboBox_Devices.Enabled.ToString, main.Button_StartSequence.Enabled.ToString}))
+        ' Disconnected, the camera no longer counts as connected and the dark frame is off.
+        Assert.Equal({False, False}, Ui.Get(Function() {main.TISCamConnected, SkyEye.Forms().Form8.btnDarkFrame.Enabled}))
     End Sub
 
     <Fact>
     Public Sub ConnectAndDisconnectThePlainCamera()
+        SkyEye.Frames(255)
         Dim main As Form1 = SkyEye.Start()
         SkyEye.Connect(main, 1)
         Assert.Equal({True, True, False, False, False, False, True}, Ui.Get(Function() {main.Button_Snaphot.Enabled, main.NumericUpDown_Interval.Visible, main.trackBarGain.Enabled, main.trackBarExposure.Enabled, main.ckbxFullAuto.Checked, SkyEye.Forms().Form8.ckbxdark.Enabled, main.otherCamConnected}))
+        Assert.True(Ui.WaitFor(Function() Shows(main.PictureBox1, Color.White)))
         Ui.Run(Sub() main.Button_Connect.PerformClick())
-        Assert.Equal("Connect", Ui.Get(Function() main.Button_Connect.Text))
+        Assert.Equal({"Connect", "False"}, Ui.Get(Function() {main.Button_Connect.Text, main.otherCamConnected.ToString}))
+        ' The camera is stopped: black frames from now on do not reach the view.
+        SkyEye.Frames(0)
+        Threading.Thread.Sleep(1000)
+        Assert.True(Ui.Get(Function() Shows(main.PictureBox1, Color.White)))
     End Sub
 
     <Fact>
@@ -35,6 +43,12 @@ Public Class CameraTests
         Ui.Run(Sub() main.ComboBox_FrameSize.SelectedIndex = -1)
         Assert.Equal({"Please select a frame size"}, Ui.Answering(Sub() main.Button_Connect.PerformClick(), DialogResult.OK))
         Assert.Equal("Connect To Camera", Ui.Get(Function() main.Button_Connect.Text))
+        ' Started with the saved camera missing: the frame sizes are there, and the camera chosen anew connects.
+        main = SkyEye.Start(configure:=Sub() SkyEye_2.My.Settings.camNameIndex = 5)
+        Assert.Equal({"4", "640x480"}, Ui.Get(Function() {main.ComboBox_FrameSize.Items.Count.ToString, main.ComboBox_FrameSize.Text}))
+        Ui.Run(Sub() GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.ComboBox_Devices, {EventArgs.Empty}))
+        SkyEye.Connect(main, 1)
+        Assert.Equal("Disconnect", Ui.Get(Function() main.Button_Connect.Text))
     End Sub
 
     <Fact>
@@ -48,7 +62,7 @@ Public Class CameraTests
                    main.trackBarGain.Value = 20
                    Ui.Release(main.trackBarGain)
                End Sub)
-        Assert.Equal({12.0, 20.0}, Ui.Get(Function() {Value(main, VCDGUIDs.VCDID_Exposure), Value(main, VCDGUIDs.VCDID_Gain)}))
+        Assert.Equal({12.0, 20.0, 12.0}, Ui.Get(Function() {Value(main, VCDGUIDs.VCDID_Exposure), Value(main, VCDGUIDs.VCDID_Gain), main.myExposureValue}))
         Assert.Equal({False, False}, Ui.Get(Function() {Auto(main, VCDGUIDs.VCDID_Exposure), Auto(main, VCDGUIDs.VCDID_Gain)}))
         Ui.Run(Sub()
                    main.checkBoxExposure.Checked = True
@@ -56,6 +70,13 @@ Public Class CameraTests
                End Sub)
         Assert.Equal({True, True}, Ui.Get(Function() {Auto(main, VCDGUIDs.VCDID_Exposure), Auto(main, VCDGUIDs.VCDID_Gain)}))
         Assert.Equal("Gain= 20 db", Ui.Get(Function() main.LabelGain.Text))
+        ' Auto gain with the exposure set by hand: the exposure shown is the slider's.
+        Ui.Run(Sub()
+                   main.checkBoxExposure.Checked = False
+                   main.trackBarExposure.Value = 7
+                   Ui.Release(main.trackBarExposure)
+               End Sub)
+        Assert.Equal(7.0, Ui.Get(Function() main.myExposureValue))
     End Sub
 
     <Fact>

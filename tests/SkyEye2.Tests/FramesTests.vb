@@ -49,6 +49,10 @@ Public Class FramesTests
         Assert.True(Ui.WaitFor(Function() main.lblSnapTimer.Text = "1 sec(s) until next image"))
         Assert.True(Ui.WaitFor(Function() File.Exists(IO.Path.Combine(day, "image 2.jpg")), 30))
         Assert.Equal({"APV= 60"}, {Ui.Get(Function() main.Label9.Text)})
+        ' A snapshot taken meanwhile does not stop the sequence: frames go on after it.
+        Ui.Run(Sub() main.Button_Snaphot.PerformClick())
+        Dim after As Integer = Ui.Get(Function() main.PicNumber) + 1
+        Assert.True(Ui.WaitFor(Function() File.Exists(IO.Path.Combine(day, "image " & after & ".jpg")), 30))
         Ui.Run(Sub() main.btnStop.PerformClick())
         Assert.Equal({"", "Start Sequence", "False"}, Ui.Get(Function() {main.lblSnapTimer.Text, main.Button_StartSequence.Text, main.Timer_Sequence.Enabled.ToString}))
     End Sub
@@ -74,6 +78,12 @@ Public Class FramesTests
     <Fact>
     Public Sub TakeDarkFrameSavesItSetsThePedestalAndSubtractsItFromFrames()
         SkyEye.Frames(12)
+        ' A hot pixel in the top-left corner: the dark frame's first bytes lie above the pedestal.
+        Using frame As New Bitmap(64, 48, PixelFormat.Format24bppRgb), g As Graphics = Graphics.FromImage(frame)
+            g.Clear(Color.FromArgb(12, 12, 12))
+            frame.SetPixel(0, 0, Color.White)
+            frame.Save(IO.Path.Combine(Environment.GetEnvironmentVariable("SKYEYE_CAMERA_FRAMES"), "frame000.png"), ImageFormat.Png)
+        End Using
         File.Delete(IO.Path.Combine(SkyEye.Documents, "DarkFrame.bmp"))
         Dim main As Form1 = SkyEye.Start()
         SkyEye.Connect(main, 0)
@@ -119,8 +129,8 @@ Public Class FramesTests
             frame.Save(other, ImageFormat.Bmp)
         End Using
         Ui.Run(Sub() finder.btnFetch.PerformClick())
-        Assert.Equal({"8", "7"}, Ui.Get(Function() {finder.TextBoxPedsetal.Text, SkyEye.Forms().Form13.numUpDn_Pedestal.Value.ToString}))
+        Assert.Equal({"7", "7"}, Ui.Get(Function() {finder.TextBoxPedsetal.Text, SkyEye.Forms().Form13.numUpDn_Pedestal.Value.ToString}))
         Ui.Answering(Sub() finder.OpenFile.PerformClick(), Ui.ChooseFile(other), DialogResult.OK)
-        Assert.Equal({"22", "21"}, Ui.Get(Function() {finder.TextBoxPedsetal.Text, SkyEye.Forms().Form13.numUpDn_Pedestal.Value.ToString}))
+        Assert.Equal({"21", "21"}, Ui.Get(Function() {finder.TextBoxPedsetal.Text, SkyEye.Forms().Form13.numUpDn_Pedestal.Value.ToString}))
     End Sub
 End Class

@@ -109,22 +109,29 @@ Public Class ScheduleTests
         Next
         Directory.SetLastWriteTime(old, Now.AddDays(-4))
         Directory.SetLastWriteTime(other, Now.AddDays(-4))
+        ' The cleanup runs in the minute after midnight, as the short time reads it, and not at noon.
+        Dim changeDateAt = Sub(shortTime As String)
+                               Ui.Run(Sub()
+                                          Dim culture As CultureInfo = CType(CultureInfo.CurrentCulture.Clone(), CultureInfo)
+                                          culture.DateTimeFormat.ShortTimePattern = "'" & shortTime & "'"
+                                          Dim saved As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                                          Threading.Thread.CurrentThread.CurrentCulture = culture
+                                          Try
+                                              main.ChangeDate()
+                                          Finally
+                                              Threading.Thread.CurrentThread.CurrentCulture = saved
+                                          End Try
+                                      End Sub)
+                           End Sub
         Ui.Run(Sub()
                    main.prevDate = "12-31-2020"
                    main.PicNumber = 7
-                   ' The cleanup runs in the minute after midnight, as the short time reads it.
-                   Dim culture As CultureInfo = CType(CultureInfo.CurrentCulture.Clone(), CultureInfo)
-                   culture.DateTimeFormat.ShortTimePattern = "'12:01 AM'"
-                   Dim saved As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-                   Threading.Thread.CurrentThread.CurrentCulture = culture
-                   Try
-                       main.ChangeDate()
-                   Finally
-                       Threading.Thread.CurrentThread.CurrentCulture = saved
-                   End Try
                End Sub)
+        changeDateAt("12:01 PM")
         Assert.Equal(images & "\" & Format(Now, "MM-dd-yyyy") & "\", Form1.FileFolderName)
         Assert.Equal(0, Ui.Get(Function() main.PicNumber))
+        Assert.True(Directory.Exists(old))
+        changeDateAt("12:01 AM")
         Assert.Equal({False, True, True}, {Directory.Exists(old), Directory.Exists(recent), Directory.Exists(other)})
     End Sub
 

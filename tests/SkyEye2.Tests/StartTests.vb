@@ -20,6 +20,31 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AFirstStartWithTheFolderDialogCancelledMakesNoFolderAndStartAsksForOne()
+        Dim atRoot As String = IO.Path.GetPathRoot(SkyEye.Documents) & Format(Now, "MM-dd-yyyy")
+        If Directory.Exists(atRoot) Then Directory.Delete(atRoot)
+        Dim main As Form1 = Nothing
+        ' As at the first start of the program: no folder saved or in use.
+        Ui.Answering(Sub() main = SkyEye.Start(configure:=Sub()
+                                                               SkyEye_2.My.Settings.imageFileFolder = ""
+                                                               Form1.topFolder = Nothing
+                                                               Form1.FileFolderName = Nothing
+                                                           End Sub), DialogResult.Cancel)
+        Assert.False(Directory.Exists(atRoot))
+        Assert.Equal("", Ui.Get(Function() SkyEye_2.My.Settings.imageFileFolder))
+        ' Start asks for the folder; once chosen, the next Start runs the sequence there.
+        SkyEye.Connect(main, 1)
+        Dim chosen As String = Ui.Scratch("chosen")
+        Ui.Run(Sub() Form1.topFolder = chosen)
+        Assert.Equal("Please select a folder location to save the image files", Ui.Answering(Sub() main.Button_StartSequence.PerformClick(), Sub(dialog) Ui.Click(dialog, "OK"), DialogResult.OK, DialogResult.OK)(0))
+        Assert.True(Ui.Get(Function() main.Button_StartSequence.Enabled))
+        Ui.Run(Sub() main.Button_StartSequence.PerformClick())
+        Assert.True(Ui.WaitFor(Function() File.Exists(IO.Path.Combine(chosen, Format(Now, "MM-dd-yyyy"), "image 0.jpg")), 30))
+        Ui.Run(Sub() main.btnStop.PerformClick())
+        Assert.False(Directory.Exists(atRoot))
+    End Sub
+
+    <Fact>
     Public Sub ChoosingTheImageFolderIsSaved()
         Dim main As Form1 = SkyEye.Start()
         Dim chosen As String = Ui.Scratch("chosen")
