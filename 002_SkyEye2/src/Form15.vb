@@ -65,8 +65,8 @@ Public Class Form15
             ' Locking as 24bpp gives three bytes per pixel whatever the file's own format.
             myBitMapData = myBitMap.LockBits(rect, Imaging.ImageLockMode.ReadWrite, Imaging.PixelFormat.Format24bppRgb)
             pnt = myBitMapData.Scan0
-            ' Stride rounds each row up to a multiple of four bytes, so row padding is summed and
-            ' counted too, e.g. width 5 gives 15 bytes and stride 16.
+            ' Stride rounds each row up to a multiple of four bytes, e.g. width 5 gives 15 bytes
+            ' and stride 16; the padding is left out of the sum and the count below.
             Length = Math.Abs(myBitMapData.Stride) * myBitMap.Height
             Dim RGBArray(Length - 1) As Byte
             System.Runtime.InteropServices.Marshal.Copy(pnt, RGBArray, 0, Length)
@@ -74,13 +74,16 @@ Public Class Form15
             Dim k As Integer = 0
             Dim ADU_SUM As Double
             For k = 0 To RGBArray.Length - 1
-                ADU_SUM = ADU_SUM + RGBArray(k)
+                If k Mod Math.Abs(myBitMapData.Stride) < myBitMap.Width * 3 Then ADU_SUM = ADU_SUM + RGBArray(k)
             Next
+            myBitMap.UnlockBits(myBitMapData)
             ' This reduces to the mean byte value, e.g. one row of 4 pixels with every byte 20:
             ' 240 / 4 / 3 = 20. CInt rounds halves to even.
-            ADU_Average = CInt(ADU_SUM / (RGBArray.Length / 3) / 3) 'Theis gives the darkframe pedestal as a sum of all ARGB in the array/(length*3 colors - in 8bit ARGB format)/3 colors
+            ADU_Average = CInt(ADU_SUM / (myBitMap.Width * myBitMap.Height) / 3) 'Theis gives the darkframe pedestal as a sum of all ARGB in the array/(length*3 colors - in 8bit ARGB format)/3 colors
+            myBitMap.Dispose()
+            DarkBitMap.Dispose() ' releases the dark frame file
 
-            TextBoxPedsetal.Text = ADU_Average.ToString + 1
+            TextBoxPedsetal.Text = ADU_Average.ToString
             ' A value outside the control's range throws and lands in the Catch below.
             Form13.numUpDn_Pedestal.Value = ADU_Average.ToString
             lblValueAcquired.Visible = True ' Notifies the user with a reminder message
