@@ -57,9 +57,9 @@ Public Class Form2
             TempHostName = "ftp://" & Hostname
 
             'If a path is already defined, show its filename without the file type.
-            If TargetPath = "Choose path to host" = False Then
+            If TargetPath <> "" And TargetPath <> "Choose path to host" Then
                 TempText = TargetPath.Substring(TargetPath.LastIndexOf("/") + 1)
-                Selected_TextBox.Text = TempText.Remove(TempText.LastIndexOf("."))
+                If TempText.Contains(".") Then Selected_TextBox.Text = TempText.Remove(TempText.LastIndexOf(".")) Else Selected_TextBox.Text = TempText
                 ' Exiting here skips the default name.
                 Exit Sub
             Else
@@ -73,6 +73,7 @@ Public Class Form2
     
     'Test the host
     Public Sub Test_WebHost()
+        Dim reader As StreamReader = Nothing
         Try
             ' Taken from Form8 before the request, so TargetPath is updated even when the test
             ' fails.
@@ -88,7 +89,7 @@ Public Class Form2
 
             ' The listing is read only to see that the server answers, and the 2000 ms timeout
             ' covers this call. Any timeout or login error goes to the Catch.
-            Dim reader As New StreamReader(request.GetResponse.GetResponseStream)
+            reader = New StreamReader(request.GetResponse.GetResponseStream)
 
             Dim name As String = reader.ReadLine
             While name IsNot Nothing
@@ -123,7 +124,8 @@ Public Class Form2
             Form1.ErrorSub = "Test_WebHost"
             Form1.WriteErrorLog()
         Finally
-
+            ' Closes the listing also when the read failed partway.
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -474,6 +476,7 @@ Public Class Form2
                         ' Remove(0, 3) drops the three-digit FTP reply code at the start of the
                         ' status line.
                         ServerResponseLabel.Text = response.StatusDescription.Remove(0, 3)
+                        response.Close()
                         request = Nothing
                     End If
 
@@ -665,6 +668,7 @@ Public Class Form2
                         ' Receive the Response of the Server 
                         Dim response1 As FtpWebResponse = request.GetResponse
                         ServerResponseLabel.Text = response1.StatusDescription.Remove(0, 3)
+                        response1.Close()
                         request = Nothing
 
                     Catch FTPEx As WebException
@@ -683,7 +687,8 @@ Public Class Form2
             If SelectedString.Contains(".") Then
 
                 If SelectedString.Contains("/") Then
-                    Selected_Text = SelectedString.Remove(0, (SelectedString.IndexOfAny("/") + 1))
+                    SelectedString = SelectedString.Remove(0, (SelectedString.IndexOfAny("/") + 1))
+                    Selected_Text = SelectedString
                 End If
 
                 Dim question As String = "Are you sure you want to delete '" & SelectedString & "' ?"
@@ -700,6 +705,7 @@ Public Class Form2
                         ' Receive the Response of the Server 
                         Dim response1 As FtpWebResponse = request.GetResponse
                         ServerResponseLabel.Text = response1.StatusDescription.Remove(0, 3)
+                        response1.Close()
                         request = Nothing
 
                     Catch FTPEx As WebException
@@ -765,12 +771,13 @@ Public Class Form2
                     Me.Text = TempHostName
 
                     ServerResponseLabel.Text = response.StatusDescription.Remove(0, 3)
+                    response.Close()
                     request = Nothing
+                    'move up a level, from the new folder to where the user was
+                    UpOneLevel()
                 Catch FTPEx As WebException
                     ServerResponseLabel.Text = CType(FTPEx.Response, FtpWebResponse).StatusDescription.Remove(0, 3)
                 End Try
-                'move up a level
-                UpOneLevel()
             End If
 
         Catch ex As Exception
@@ -869,10 +876,13 @@ Public Class Form2
 
             ftpStream = request.GetRequestStream
 
-            ' Write the Contents of the File to the Request Stream 
-            ftpStream.Write(buffer, 0, buffer.Length)
-
-            ftpStream.Close()
+            ' Write the Contents of the File to the Request Stream; the stream is closed also
+            ' when the write fails.
+            Try
+                ftpStream.Write(buffer, 0, buffer.Length)
+            Finally
+                ftpStream.Close()
+            End Try
             ftpStream.Dispose()
 
             ' Get 100% complete notification
@@ -881,7 +891,8 @@ Public Class Form2
             uploadErrorIntervalBoolean = False
 
         Catch ex As Exception
-
+            ' Logged by RunWorkerCompleted, on the forms' thread.
+            e.Result = ex.ToString
         End Try
 
     End Sub
@@ -899,6 +910,9 @@ Public Class Form2
         If uploadErrorIntervalBoolean Then
             Form1.WebserverResponseLabel.Text = "Network Error"
             ServerResponseLabel.Text = "Network Error"
+            Form1.ErrorMessage = e.Result
+            Form1.ErrorSub = "BackgroundWorkerIntervalUpload_DoWork"
+            Form1.WriteErrorLog()
         Else
             ServerResponseLabel.Text = "Connected"
             Form1.WebserverResponseLabel.Text = "Connected"
@@ -940,6 +954,8 @@ Public Class Form2
     Private Sub BackgroundWorkerAnomalyUpload_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerAnomalyUpload.DoWork
 
         Try
+            ' Set before any work and cleared only after the last write, as for the interval upload.
+            uploadErrorAnomalyBoolean = True
 
             'report progress 0 percent on start of upload
             BackgroundWorkerAnomalyUpload.WorkerReportsProgress = True
@@ -967,10 +983,12 @@ Public Class Form2
 
             ftpStream = request.GetRequestStream
 
-            'Write the Contents of the File to the Request Stream 
-            ftpStream.Write(buffer, 0, buffer.Length)
-
-            ftpStream.Close()
+            'Write the Contents of the File to the Request Stream, closed also when the write fails
+            Try
+                ftpStream.Write(buffer, 0, buffer.Length)
+            Finally
+                ftpStream.Close()
+            End Try
             ftpStream.Dispose()
 
             'report progress 100 percent when successful upload completed (see below)

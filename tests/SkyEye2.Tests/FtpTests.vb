@@ -169,6 +169,16 @@ Public Class UploadTests
         Assert.True(Ui.WaitFor(Function() main.WebserverResponseLabel.Text = "Network Error", 30))
         Ui.Run(Sub() main.btnStop.PerformClick())
         Assert.Equal("Network Error", Ui.Get(Function() SkyEye.Forms().Form8.WebserverResponseLabel.Text))
+        ' The night movie's upload, refused the same way, says so too.
+        Form8.movieDirectory = Ui.Scratch("movie") & "/"
+        File.WriteAllText(Form8.movieDirectory & "anomalyVideo.mp4", "movie")
+        Ui.Run(Sub()
+                   Form8.VideoFormatType = "mp4"
+                   main.WebserverResponseLabel.Text = ""
+                   SkyEye.Forms().Form2.UploadAnomaly()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Not SkyEye.Forms().Form2.BackgroundWorkerAnomalyUpload.IsBusy And main.WebserverResponseLabel.Text <> ""))
+        Assert.Equal("Network Error", Ui.Get(Function() main.WebserverResponseLabel.Text))
     End Sub
 End Class
 
