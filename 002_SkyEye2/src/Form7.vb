@@ -52,7 +52,7 @@ Public Class Form7
     Public ImageFormatType As String
 
 
-    Public ADU_Gross As Integer
+    Public ADU_Gross As Long
     Public ADU_Average As Integer
     Public zoomFactor As Integer
     Public bmap As Bitmap
@@ -152,9 +152,9 @@ Public Class Form7
 
             Dim di As New IO.DirectoryInfo(dir)
             Dim aryFi As IO.FileInfo() = di.GetFiles("*" & ImageFormatType, IO.SearchOption.TopDirectoryOnly)
-            ' This is a count of files with the extension, not the highest frame number. With
-            ' frames 0 to 99 it is 100, so the trackbar range assumes contiguous numbering.
-            MaxFileNumber = aryFi.Length
+            ' One past the last frame, counted from the one opened: frames 0 to 99 give 100, and
+            ' frames 1 to 5 give 6. The range assumes contiguous numbering.
+            MaxFileNumber = Filenumber + aryFi.Length
             TrackBar1.Minimum = Filenumber
             TrackBar1.Maximum = MaxFileNumber
             TrackBar1.Value = Filenumber
@@ -212,14 +212,24 @@ Public Class Form7
                 PathString = dir & "\" & FilenameOnly & Filenumber & ImageFormatType
                 Play.Text = "Play"
                 ClickCount = 2
+                ' The last frame is shown with its number; Play then starts again from the first.
+                PictureBox1.Load(IO.Path.GetFullPath(PathString))
+                FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
                 Filenumber = MinFilenumber
+                Exit Sub
             End If
 
             PictureBox1.Load(IO.Path.GetFullPath(PathString))
             TrackBar1.Value = Filenumber
             FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
         Catch ex As Exception
-
+            ' A frame that is missing or unreadable stops the playback.
+            Timer1.Enabled = False
+            Play.Text = "Play"
+            ClickCount = 0
+            Form1.ErrorMessage = ex.ToString
+            Form1.ErrorSub = "Form7_Timer1_Tick"
+            Form1.WriteErrorLog()
         End Try
 
     End Sub
@@ -416,8 +426,8 @@ Public Class Form7
     Public Sub EndFrame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EndFrame.Click
         Try
             If TextBox1.Text = "" Then
-                ' With the box empty, the end frame is the one before the frame currently shown.
-                EndFileNumber = Filenumber - 1
+                ' With the box empty, the end frame is the frame currently shown.
+                EndFileNumber = Filenumber
             Else
                 EndFileNumber = Val(TextBox1.Text)
             End If
@@ -546,7 +556,7 @@ Public Class Form7
             If MovieFormatComboBox.SelectedIndex = 0 Then
                 Str_Bilder.AppendLine("mencoder mf://@list.txt -mf fps=" & fps & " -o " & VideoFileName & "." & FormatType & " -vf scale=640:480,harddup -of lavf -lavfopts format=mp4 -ovc x264 -sws 9 -x264encopts nocabac:level_idc=30:bframes=0:bitrate=800:threads=auto:turbo=1:global_header:threads=auto:subq=2:frameref=2:partitions=all:trellis=1:chroma_me:me=umh")
             Else
-                Str_Bilder.AppendLine("mencoder mf://@list.txt -mf w=650:h=489:fps=" & fps & ":type=jpg -ovc lavc" & LibraryType & "-lavcopts" & CodecType & "trell -oac copy -o SkyeyeVideo." & FormatType)
+                Str_Bilder.AppendLine("mencoder mf://@list.txt -mf w=650:h=489:fps=" & fps & ":type=" & ImageFormatType.TrimStart("."c) & " -ovc lavc" & LibraryType & "-lavcopts" & CodecType & "trell -oac copy -o SkyeyeVideo." & FormatType)
             End If
 
             ' After encoding, the batch copies the video up into the image folder and deletes the
@@ -573,11 +583,9 @@ Public Class Form7
         Try
             Timer4.Enabled = False
             Dim dir As String = System.IO.Path.GetDirectoryName(PathString)
-            Dim FileCount2 As Integer = (My.Computer.FileSystem.GetDirectoryInfo(dir).GetFiles.Length)
-
-            ' The upper bound is the file count of the image folder. File.Delete does not throw
-            ' for a name that does not exist.
-            For FileCount = 0 To FileCount2
+            ' The frames copied for the movie. File.Delete does not throw for a name that does
+            ' not exist.
+            For FileCount = StartFileNumber To EndFileNumber
 
                 File.Delete(dir & "\SubFolder\" & FilenameOnly & FileCount & ImageFormatType)
             Next
@@ -650,7 +658,7 @@ Public Class Form7
             sensitivity = TrackBar2.Value
             ' i starts at Stride + 1, the green byte of pixel 0 in row 1 (24bpp stores B, G, R),
             ' and steps 3 bytes. Starting one row in and stopping two rows before the end keeps
-            ' the i - Stride and i + 2 * Stride neighbour reads inside both buffers.
+            ' the neighbour reads of the rows above and below inside both buffers.
             For i = newBMD.Stride + 1 To mRgbaBytesNew.Length - newBMD.Stride * 2 - 1 Step 3
                 ' The output m4 is grey: the green byte is copied into all three channels.
                 mRgbaBytes(i) = mRgbaBytesNew(i)
@@ -663,20 +671,19 @@ Public Class Form7
                 If mRgbaBytesNew(i) > mRgbaBytesOld(i) + sensitivity And
                     mRgbaBytesNew(i) > mRgbaBytesOld(i + 3) + sensitivity And
                     mRgbaBytesNew(i) > mRgbaBytesOld(i - 3) + sensitivity And
-                    mRgbaBytesNew(i) > mRgbaBytesOld(i + newBMD.Stride * 2) + sensitivity And
+                    mRgbaBytesNew(i) > mRgbaBytesOld(i + newBMD.Stride) + sensitivity And
                     mRgbaBytesNew(i) > mRgbaBytesOld(i - newBMD.Stride + 3) + sensitivity And
-                    mRgbaBytesNew(i) > mRgbaBytesOld(i - newBMD.Stride + 1) + sensitivity And
+                    mRgbaBytesNew(i) > mRgbaBytesOld(i - newBMD.Stride) + sensitivity And
                     mRgbaBytesNew(i) > mRgbaBytesOld(i + newBMD.Stride - 3) + sensitivity And
                     mRgbaBytesNew(i) > mRgbaBytesOld(i + (newBMD.Stride + 3)) + sensitivity Then
                     Application.DoEvents()
                     ' Later matches overwrite pixel_x and pixel_y, so the circle and the reported
                     ' location mark the last match in scan order.
                     pixeldetected = True
-                    pixel_y = Math.Round(i / newBMD.Stride)
+                    pixel_y = i \ newBMD.Stride
                     ' Worked example with Stride 1920 (640 px): i = 1920*100 + 3*50 + 1 = 192151
                     ' gives pixel_y = 100 and a raw x of 690, reduced below to 50. For i = 193201
-                    ' (column 400), i / Stride rounds up to 101, and the formula still yields 400.
-                    ' So the rounded row can be one too high for the right half of a row.
+                    ' (column 400), i \ Stride is still 100, and the formula yields 400.
                     pixel_x = Math.Round((newBMD.Stride / 3) - (pixel_y / newBMD.Stride) - ((pixel_y * newBMD.Stride - i) / 3))
                     If pixel_x > Math.Round(newBMD.Stride / 3) Then
                         pixel_x = pixel_x - Math.Round(newBMD.Stride / 3)
@@ -695,6 +702,9 @@ Public Class Form7
             newbmap = m4
             m2.Dispose()
             m.Dispose()
+            ' Releases both frame files.
+            current_bmap.Dispose()
+            prev_bmap.Dispose()
             GC.Collect()
             '================================================================
 
@@ -755,8 +765,7 @@ Public Class Form7
 
             For i = 1 To mRgbaBytesNew.Length - 1 Step 3
                 ' This sums the green byte of each pixel, plus any row padding bytes that fall on
-                ' the step. ADU_Gross is an Integer, so more than about 8.4 million samples of 255
-                ' (2,147,483,647 / 255) overflow and end in the Catch.
+                ' the step. ADU_Gross is a Long, so no image size overflows it.
                 ADU_Gross = ADU_Gross + mRgbaBytesNew(i)
             Next
             m.UnlockBits(newBMD)
@@ -796,21 +805,23 @@ Public Class Form7
                         dir = System.IO.Path.GetDirectoryName(PathString)
                         PathString = dir & "\" & FilenameOnly & Filenumber & ImageFormatType
 
-                        If Filenumber >= MaxFileNumber Or scanPause = 2 Then
+                        ' The last frame has no next one to compare with, so the scan ends there.
+                        If Filenumber >= MaxFileNumber - 1 Or scanPause = 2 Then
                             ' When the scan ends, the viewer switches to the saved anomaly frames.
                             ' FilenameParser then reads Filenumber 1 and FilenameOnly "anomaly"
                             ' from "anomaly1", and MaxFileNumber becomes the file count of that
                             ' folder.
                             SavedPath = dir & "\" & DateString & "\anomaly" & AnomalyFileNumber & ImageFormatType
                             TempString = "anomaly1" & ImageFormatType
-                            FilenameParser()
+                            ' Only a scan that saved anomalies switches to them and says so.
+                            If AnomalyFileNumber > 0 Then FilenameParser()
                             Detection_Button.Text = "Start"
                             startButtontoggle = 0
-                            MessageBox.Show("Image files with anomalies detected have been saved to: " & vbCr & "     " & dir & "\" & DateString & vbCr & vbCr & "            Click the ""Play"" button to view the images.", "SkyEye Viewer")
+                            If AnomalyFileNumber > 0 Then MessageBox.Show("Image files with anomalies detected have been saved to: " & vbCr & "     " & dir & "\" & DateString & vbCr & vbCr & "            Click the ""Play"" button to view the images.", "SkyEye Viewer")
                             Anomaly_Location_Label.Text = "Paused"
                             ' Anomaly_Found increments before it copies, so the next scan's first
-                            ' file is anomaly2.
-                            AnomalyFileNumber = 1
+                            ' file is anomaly1 again.
+                            AnomalyFileNumber = 0
                             Exit Sub
                         End If
 
@@ -901,6 +912,7 @@ Public Class Form7
         End Using
         Dim C As Color
         C = bmp.GetPixel(0, 0)
+        bmp.Dispose()
         ' Plain mean of the three channels, e.g. R, G, B = 90, 100, 110 gives 100.
         Return (Math.Round((Math.Round(C.R) + Math.Round(C.G) + Math.Round(C.B)) / 3))
 

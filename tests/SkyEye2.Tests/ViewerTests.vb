@@ -34,9 +34,9 @@ Public Class ViewerTests
         Assert.NotNull(Ui.Get(Function() viewer.PictureBox1.Image))
         Ui.Run(Sub() viewer.Play.PerformClick())
         Assert.Equal("Pause", Ui.Get(Function() viewer.Play.Text))
-        ' It plays to the last frame, then stops and goes back to the first.
+        ' It plays to the last frame and stops there, showing its number; Play starts over from the first.
         Assert.True(Ui.WaitFor(Function() viewer.Play.Text = "Play"))
-        Assert.Equal({"Frame Number: 0", "image 5.jpg"}, {Frame(viewer), IO.Path.GetFileName(Ui.Get(Function() viewer.PathString))})
+        Assert.Equal({"Frame Number: 5", "image 5.jpg", "5", "0"}, {Frame(viewer), IO.Path.GetFileName(Ui.Get(Function() viewer.PictureBox1.ImageLocation)), Ui.Get(Function() viewer.TrackBar1.Value.ToString), Ui.Get(Function() viewer.Filenumber.ToString)})
         Ui.Run(Sub()
                    viewer.NumericUpDown1.Value = 1
                    viewer.Play.PerformClick()
@@ -126,6 +126,9 @@ Public Class ViewerTests
         Assert.InRange(Ui.Get(Function() viewer.pixel_y), 147, 156)
         Assert.All(yellow, Sub(count) Assert.True(count > 300))
         ' The viewer now shows the anomalies.
-        Assert.Equal({"anomaly", "2", "Paused"}, Ui.Get(Function() {viewer.FilenameOnly, viewer.MaxFileNumber.ToString, viewer.Anomaly_Location_Label.Text}))
+        Assert.Equal({"anomaly", "3", "Paused"}, Ui.Get(Function() {viewer.FilenameOnly, viewer.MaxFileNumber.ToString, viewer.Anomaly_Location_Label.Text}))
+        ' Numbered from 1, the last of them is reached by a step.
+        Ui.Run(Sub() viewer.Forward.PerformClick())
+        Assert.Equal({"Frame Number: 2", "anomaly2.jpg"}, {Frame(viewer), IO.Path.GetFileName(Ui.Get(Function() viewer.PictureBox1.ImageLocation))})
     End Sub
 End Class
