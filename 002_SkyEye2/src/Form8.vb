@@ -313,6 +313,9 @@ Public Class Form8
         fps = NumericUpDownFramerate.Value
     End Sub
     Public Sub Create_Interval_Movie()  'New code 9/31/2013
+        ' Skipped while another movie is encoded in the day folder's SubFolder; the movie timer
+        ' makes the next one.
+        If mencoderBusy Then Exit Sub
         Form1.makingAnomalyMovie = False
         ' myPath takes ffName before ffName is rebuilt below, so it holds the previous run's
         ' folder. It is empty on the first run.
@@ -429,11 +432,10 @@ Public Class Form8
                 sb.AppendLine("mencoder mf://@list.txt -mf w=650:h=489:fps=" & fps & ":type=jpg -ovc lavc" & LibraryType & "-lavcopts" & CodecType & "trell -oac copy -o intervalVideo." & VideoFormatType)
             End If
             System.IO.File.WriteAllText(sOriginalDirectory & "SubFolder\mencoder2.bat", sb.ToString())  ' New code 4/17/2013
-            ' Only one mencoder run at a time. While the flag is set, this run is dropped and
-            ' TimerMencoderBusy retries every 15 seconds.
+            ' Only one mencoder run at a time. While the flag is set, this run is cancelled, and its
+            ' completion arms TimerMencoderBusy to retry it every 15 seconds.
             If mencoderBusy Then
-                TimerMencoderBusy.Interval = 15000
-                TimerMencoderBusy.Enabled = True
+                e.Cancel = True
                 Exit Sub
             Else
                 mencoderBusy = True
@@ -453,6 +455,8 @@ Public Class Form8
     Private Sub BackgroundWorkerInterval_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorkerInterval.ProgressChanged
     End Sub
     Private Sub BackgroundWorkerInterval_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerInterval.RunWorkerCompleted
+        ' A cancelled run made no video: the retry is armed here, on the forms' thread.
+        If e.Cancelled Then TimerMencoderBusy.Tag = sender : TimerMencoderBusy.Interval = 15000 : TimerMencoderBusy.Enabled = True : Exit Sub
         swatch.Stop()
         elapsedTime = swatch.ElapsedMilliseconds
         Form6.lblRender.Text = (elapsedTime / 1000) & " sec."
@@ -474,9 +478,6 @@ Public Class Form8
         End Try
     End Sub
     Private Sub TimerIntervalVideoCreationDelay_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerIntervalVideoCreationDelay.Tick
-        ' Any delay timer tick clears the busy flag that DoWork set, which lets a deferred run
-        ' start.
-        mencoderBusy = False
         Try
             ' The bar gains one step every 10 ticks, about once a second, and stops at its
             ' Maximum.
@@ -491,6 +492,9 @@ Public Class Form8
             ' seconds before it is copied and uploaded. Across those ticks the bar gains 20 steps,
             ' taking it from 80 to 100.
             If iCounter = 200 Then
+                ' The video leaves SubFolder now: the busy flag that DoWork set is cleared here,
+                ' which lets a deferred run start.
+                mencoderBusy = False
                 If My.Computer.FileSystem.FileExists(System.Environment.CurrentDirectory & "\intervalVideo." & VideoFormatType) Then ' new code. 1/13/2014 
                     ' Copies the video from SubFolder up to the day folder, replacing the previous
                     ' one. Nothing is copied when mencoder produced no file.
@@ -549,6 +553,8 @@ Public Class Form8
         ProgressBar1.Value = 0
     End Sub
     Public Sub CreateAnomalyMovie()   'New code 9/28/2013
+        ' While another movie is encoded in SubFolder, the night movie waits for its delay again.
+        If mencoderBusy Then Form1.TimerAnomalyMovieCreateDelay.Enabled = True : Exit Sub
         ProgressBar1.Value = 10
         Form1.makingAnomalyMovie = True
         MovieUpDnInterval.Enabled = False
@@ -648,17 +654,18 @@ Public Class Form8
                 ' FileCountAmount adds yesterday's frame count on top of its earlier value.
                 FileCountAmount = FileCountAmount + numberOfFrames ' New line 9/26/2013
                 myPath = sOriginalDirectory
-                ' This counts every file in today's folder, not only jpg files. The loop below
-                ' expects numbered images from 1.
+                ' This counts every file in today's folder, not only jpg files, so the loop below
+                ' also tries names past the last frame ("image 0" is the first); a name without a
+                ' file is left out.
                 dirb = My.Computer.FileSystem.GetDirectoryInfo(sOriginalDirectory).GetFiles.Count()
                 tdayFrameCount = 0
-                For iCounter = 1 To dirb - 1
+                For iCounter = 0 To dirb - 1
                     fileInfo = My.Computer.FileSystem.GetFileInfo(sOriginalDirectory & "\" & image_Name & " " & iCounter & ImageFormatType)
                     ' Keeps today's frames written before sunrise minus the "before sunrise"
                     ' minutes. For example, sunrise 06:40 with 30 gives a cutoff of 06:10. The
                     ' control allows -120 to 120, and a negative value moves the cutoff after
                     ' sunrise.
-                    If Date.Compare(fileInfo.LastWriteTime, sunRise.AddMinutes(Convert.ToDouble(-numUpDnBeforeSunrise.Value))) < 0 Then
+                    If fileInfo.Exists And Date.Compare(fileInfo.LastWriteTime, sunRise.AddMinutes(Convert.ToDouble(-numUpDnBeforeSunrise.Value))) < 0 Then
                         ' No separator is added here, because sOriginalDirectory already ends in a
                         ' backslash.
                         sb.AppendLine(sOriginalDirectory & image_Name & " " & iCounter & ImageFormatType)
@@ -703,8 +710,7 @@ Public Class Form8
             System.IO.File.WriteAllText(sOriginalDirectory & "SubFolder\mencoder2.bat", sb.ToString())
 
             If mencoderBusy Then
-                TimerMencoderBusy.Interval = 15000
-                TimerMencoderBusy.Enabled = True
+                e.Cancel = True
                 Exit Sub
             Else
                 mencoderBusy = True
@@ -721,6 +727,7 @@ Public Class Form8
     Private Sub BackgroundWorkerAnomaly_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorkerAnomaly.ProgressChanged
     End Sub
     Private Sub BackgroundWorkerAnomaly_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerAnomaly.RunWorkerCompleted
+        If e.Cancelled Then TimerMencoderBusy.Tag = sender : TimerMencoderBusy.Interval = 15000 : TimerMencoderBusy.Enabled = True : Exit Sub
         swatch.Stop()
         elapsedTime = swatch.ElapsedMilliseconds
         Form6.lblRender.Text = (elapsedTime / 1000) & " sec."
@@ -737,7 +744,6 @@ Public Class Form8
         End Try
     End Sub
     Private Sub TimerAnomalyVideoCreationDelay_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAnomalyVideoCreationDelay.Tick
-        mencoderBusy = False
         Try
             aCount += 1
             If aCount = 10 And ProgressBar1.Value < ProgressBar1.Maximum Then
@@ -749,6 +755,7 @@ Public Class Form8
             ' 300 ticks of 100 ms give at least 30 seconds before the night video is copied and
             ' uploaded.
             If aCounter = 300 Then
+                mencoderBusy = False
                 If My.Computer.FileSystem.FileExists(System.Environment.CurrentDirectory & "\anomalyVideo." & VideoFormatType) Then ' added 1/5/2013
                     My.Computer.FileSystem.CopyFile(System.Environment.CurrentDirectory & "\anomalyVideo." & VideoFormatType, movieDirectory & "anomalyVideo." & VideoFormatType, True) 'New code. 3/30/2013
                 End If
@@ -773,7 +780,7 @@ Public Class Form8
             If ckbxIntervalChecked = True And Form1.makingAnomalyMovie = False Then
                 My.Computer.FileSystem.RenameFile(movieDirectory & "\anomalyVideo." & VideoFormatType, "anomalyVideo." & VideoFormatType) 'New code 1/16/2014 
             End If
-            If My.Computer.FileSystem.FileExists(System.Environment.CurrentDirectory & "anomalyVideo." & VideoFormatType) And Form1.makingAnomalyMovie = True Then 'New code 1/16/2014 
+            If My.Computer.FileSystem.FileExists(movieDirectory & "anomalyVideo." & VideoFormatType) And Form1.makingAnomalyMovie = True Then 'New code 1/16/2014 
                 anomalyMovieCompleted = True
             End If
             sOriginalDirectory = Form1.FileFolderName
@@ -810,10 +817,12 @@ Public Class Form8
         End Try
     End Sub
     Private Sub TimerMencoderBusy_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMencoderBusy.Tick
-        ' Restarts only the interval worker, once the busy flag is clear and that worker is idle.
-        If Not mencoderBusy And Not BackgroundWorkerInterval.IsBusy Then
+        ' Restarts the worker whose run was cancelled, once the busy flag is clear and that worker
+        ' is idle.
+        Dim deferred As System.ComponentModel.BackgroundWorker = TimerMencoderBusy.Tag
+        If Not mencoderBusy And Not deferred.IsBusy Then
             TimerMencoderBusy.Enabled = False
-            BackgroundWorkerInterval.RunWorkerAsync()
+            deferred.RunWorkerAsync()
         End If
     End Sub
     Private Sub ckbxintervalMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbxintervalMovie.Click

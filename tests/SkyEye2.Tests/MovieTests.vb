@@ -23,6 +23,15 @@ Public Class MovieTests
         Jpegs(day, 6, Now)
         Ui.Run(Sub() main.ToolStripMenuItemViewer.PerformClick())
         Dim viewer As Form7 = Ui.Get(Function() SkyEye.Forms().Form7)
+        ' Made from PNG frames, opened in the viewer.
+        day = Ui.Scratch("pngs")
+        For i As Integer = 0 To 5
+            Using frame As New Bitmap(160, 120, PixelFormat.Format24bppRgb), g As Graphics = Graphics.FromImage(frame)
+                g.Clear(Color.FromArgb(i * 40, 0, 0))
+                frame.Save(IO.Path.Combine(day, "image " & i & ".png"), ImageFormat.Png)
+            End Using
+        Next
+        Ui.Answering(Sub() viewer.FIlePath.PerformClick(), Ui.ChooseFile(IO.Path.Combine(day, "image 0.png")), DialogResult.OK)
         Assert.Equal({"Click on 'End' button while desired ending frame is being displayed"}, Ui.Answering(Sub() viewer.CreateMovie.PerformClick(), DialogResult.OK))
         Ui.Run(Sub()
                    viewer.TextBox1.Text = "4"
@@ -82,6 +91,8 @@ Public Class MovieTests
                                                                       SkyEye_2.My.Settings.rBtnNighttime = True
                                                                       SkyEye_2.My.Settings.rbtndaynight_ = False
                                                                       SkyEye_2.My.Settings.ntMovie = True
+                                                                      SkyEye_2.My.Settings.intervalMovie = True
+                                                                      SkyEye_2.My.Settings.fcValue = 10
                                                                       SkyEye_2.My.Settings.interval_value = 1
                                                                   End Sub)
         Form8.sunRise = Now.AddHours(-1)
@@ -92,18 +103,25 @@ Public Class MovieTests
         For i As Integer = 0 To 2
             File.Move(IO.Path.Combine(yesterday, "late", "image " & i & ".jpg"), IO.Path.Combine(yesterday, "image " & (i + 3) & ".jpg"))
         Next
-        Jpegs(SkyEye.DayFolder(), 3, Form8.sunRise.AddHours(-2))
+        Jpegs(SkyEye.DayFolder(), 12, Form8.sunRise.AddHours(-2))
         SkyEye.Connect(main, 1)
         Ui.Run(Sub() main.Button_StartSequence.PerformClick())
         Assert.True(Ui.WaitFor(Function() main.Button_StartSequence.Text = "Paused"))
-        ' The delay armed for the night movie, run out.
-        Ui.Run(Sub() main.TimerAnomalyMovieCreateDelay.Interval = 100)
+        ' The delay armed for the night movie, run out while an interval movie is still being made:
+        ' the night movie waits for it, and both are made.
+        Ui.Run(Sub()
+                   SkyEye.Forms().Form8.Create_Interval_Movie()
+                   main.TimerAnomalyMovieCreateDelay.Interval = 100
+               End Sub)
         Dim movie As String = IO.Path.Combine(SkyEye.DayFolder(), "anomalyVideo.mp4")
-        Assert.True(Ui.WaitFor(Function() File.Exists(movie), 120))
+        Assert.True(Ui.WaitFor(Function() File.Exists(movie), 180))
         Assert.True(New FileInfo(movie).Length > 1000)
+        Assert.True(New FileInfo(IO.Path.Combine(SkyEye.DayFolder(), "intervalVideo.mp4")).Length > 1000)
         Dim used As String() = File.ReadAllLines(IO.Path.Combine(SkyEye.DayFolder(), "SubFolder", "list.txt")).Select(Function(l) l.Replace("\", "/")).ToArray()
-        Assert.Equal({3, 4, 5}, used.Where(Function(l) l.Contains(Format(Now.AddDays(-1), "MM-dd-yyyy"))).Select(Function(l) CInt(l.Split(" "c).Last().Split("."c)(0))).ToArray())
-        Assert.Contains(used, Function(l) l.EndsWith("/" & Format(Now, "MM-dd-yyyy") & "/image 1.jpg"))
+        Dim numbers = Function(day As Date) used.Where(Function(l) l.Contains(Format(day, "MM-dd-yyyy"))).Select(Function(l) CInt(l.Split(" "c).Last().Split("."c)(0))).ToArray()
+        Assert.Equal({3, 4, 5}, numbers(Now.AddDays(-1)))
+        ' Today's frames from before sunrise, and no name without a frame (the camera's "image 0" is newer).
+        Assert.Equal(Enumerable.Range(1, 11).ToArray(), numbers(Now))
         ' Uploaded beside the frames' name, as anomaly.mp4.
         Assert.True(Ui.WaitFor(Function() File.Exists(IO.Path.Combine(host, "anomaly.mp4")) AndAlso File.ReadAllBytes(IO.Path.Combine(host, "anomaly.mp4")).SequenceEqual(File.ReadAllBytes(movie))))
     End Sub
