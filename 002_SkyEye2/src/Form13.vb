@@ -57,11 +57,11 @@ Public Class Form13
     End Sub
     Private Sub btnSunset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSunset.Click
         'FILE EXPLORER DIAGLOG Set NOT only for exe files.--------------------------------
+        OpenFileDialogSunSet.FileName = ""
         If My.Settings.tBoxSunSetScript <> "" Then
             OpenFileDialogSunSet.FileName = My.Settings.tBoxSunSetScript
         End If
-        OpenFileDialogSunSet.Filter = "all files|*.*|vbs|*.vbs|exe|*.exe|bat|.bat"
-        OpenFileDialogSunSet.FileName = ""
+        OpenFileDialogSunSet.Filter = "all files|*.*|vbs|*.vbs|exe|*.exe|bat|*.bat"
         OpenFileDialogSunSet.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop
         OpenFileDialogSunSet.ShowDialog()
     End Sub
@@ -70,11 +70,11 @@ Public Class Form13
         txtbxSunset.Text = OpenFileDialogSunSet.FileName
     End Sub
     Private Sub btnSunRise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSunRise.Click
+        OpenFileDialogSunRise.FileName = ""
         If My.Settings.tBoxSunRiseScript <> "" Then
             OpenFileDialogSunRise.FileName = My.Settings.tBoxSunRiseScript
         End If
-        OpenFileDialogSunRise.Filter = "all files|*.*|vbs|*.vbs|exe|*.exe|bat|.bat"
-        OpenFileDialogSunRise.FileName = ""
+        OpenFileDialogSunRise.Filter = "all files|*.*|vbs|*.vbs|exe|*.exe|bat|*.bat"
         OpenFileDialogSunRise.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop
         OpenFileDialogSunRise.ShowDialog()
     End Sub
