@@ -21,7 +21,9 @@ Public Class Form1
     Public Sub Install_C()
         ' Blocks the UI thread until the installer process exits, so the form does not respond
         ' meanwhile.
-        Process.Start("VC_redist.x86.exe").WaitForExit()
+        Using installer As Process = Process.Start("VC_redist.x86.exe")
+            installer.WaitForExit()
+        End Using
         Button1.Text = "Done"
         My.Settings._btn1 = True
         ' Saved at once so the completed step survives the restart the C++ installer may ask for.
@@ -32,7 +34,9 @@ Public Class Form1
         Install_Driver()
     End Sub
     Public Sub Install_Driver()
-        Process.Start("Cam33U_setup_5.0.1.1608.exe").WaitForExit()
+        Using installer As Process = Process.Start("Cam33U_setup_5.0.1.1608.exe")
+            installer.WaitForExit()
+        End Using
         Button2.Text = "Done"
         My.Settings._btn2 = True
         My.Settings.Save()
@@ -42,7 +46,11 @@ Public Class Form1
         InstallApp()
     End Sub
     Public Sub InstallApp()
-        Process.Start("SkyEye2 Setup.exe").WaitForExit()
+        Using installer As Process = Process.Start("SkyEye2 Setup.exe")
+            installer.WaitForExit()
+            ' A cancelled or failed setup is not saved as done, and the wizard stays open.
+            If installer.ExitCode <> 0 Then Exit Sub
+        End Using
         My.Settings._btn3 = True
         My.Settings.Save()
 
