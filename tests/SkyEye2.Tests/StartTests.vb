@@ -22,7 +22,6 @@ Public Class StartTests
     <Fact>
     Public Sub AFirstStartWithTheFolderDialogCancelledMakesNoFolderAndStartAsksForOne()
         Dim atRoot As String = IO.Path.GetPathRoot(SkyEye.Documents) & Format(Now, "MM-dd-yyyy")
-        If Directory.Exists(atRoot) Then Directory.Delete(atRoot)
         Dim main As Form1 = Nothing
         ' As at the first start of the program: no folder saved or in use.
         Ui.Answering(Sub() main = SkyEye.Start(configure:=Sub()
