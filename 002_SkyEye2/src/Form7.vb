@@ -212,16 +212,13 @@ Public Class Form7
                 PathString = dir & "\" & FilenameOnly & Filenumber & ImageFormatType
                 Play.Text = "Play"
                 ClickCount = 2
-                ' The last frame is shown with its number; Play then starts again from the first.
-                PictureBox1.Load(IO.Path.GetFullPath(PathString))
-                FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
-                Filenumber = MinFilenumber
-                Exit Sub
             End If
 
             PictureBox1.Load(IO.Path.GetFullPath(PathString))
             TrackBar1.Value = Filenumber
             FrameNumber.Text = "Frame Number: " & Filenumber & vbCr & File.GetLastWriteTime(PathString)
+            ' At the end the last frame is shown with its number; Play then starts again from the first.
+            If Not Timer1.Enabled Then Filenumber = MinFilenumber
         Catch ex As Exception
             ' A frame that is missing or unreadable stops the playback.
             Timer1.Enabled = False
