@@ -280,7 +280,7 @@ Partial Public Class Form1
                     Exit Sub
 
                 Catch ioe As InvalidOperationException
-                    MessageBox.Show(("This application cannot be updated. It is likely not a ClickOnce application. Error: ") & ioe.Message)
+                    MessageBox.Show("This application cannot be updated. It is likely not a ClickOnce application. Error: " & ioe.Message)
                     Exit Sub
                 End Try
 
@@ -289,20 +289,20 @@ Partial Public Class Form1
 
                     ' A required update skips the prompt and installs straight away.
                     If Not info.IsUpdateRequired Then
-                        Dim dr = MessageBox.Show(("An update is available. Would you like to update the application now?"), ("Update Available"), MessageBoxButtons.OKCancel)
+                        Dim dr = MessageBox.Show("An update is available. Would you like to update the application now?", "Update Available", MessageBoxButtons.OKCancel)
 
                         If Not (System.Windows.Forms.DialogResult.OK = dr) Then doUpdate = False
                     Else
                         ' Display a message that the app MUST reboot. Display the minimum required version.
-                        MessageBox.Show(("This application has detected a mandatory update from your current version to version ") & info.MinimumRequiredVersion.ToString() & _
-                            (". The application will now install the update and restart."), ("Update Available"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("This application has detected a mandatory update from your current version to version " & info.MinimumRequiredVersion.ToString() & _
+                            ". The application will now install the update and restart.", "Update Available", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
 
                     If doUpdate Then
                         Try
 
                             ad.Update()
-                            MessageBox.Show(("The application has been upgraded, and will now restart."))
+                            MessageBox.Show("The application has been upgraded, and will now restart.")
                             ' Restart is needed to launch the newly installed version.
                             System.Windows.Forms.Application.Restart()
 
@@ -352,7 +352,7 @@ Partial Public Class Form1
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         Form6.Visible = True
         Form6.TopMost = True
-        Form6.tboxAbout.Text = ("" & vbCr & vbLf & "SkyEye 2 ver.") & vers & ("" & vbCr & vbLf & "© GallaVex 2020")
+        Form6.tboxAbout.Text = vbCrLf & "SkyEye 2 ver." & vers & vbCrLf & "© GallaVex 2020"
         Form6.RefreshValues()
 
     End Sub
@@ -706,16 +706,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripButtonZoomPreview_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonZoomPreview.Click
-        Dim index = ComboBox_FrameSize.SelectedIndex
         ' The frame size enum is cast straight from the combo index, so the combo items must stay
         ' in enum order.
-        Dim frame0 As DSCamCapture.FrameSizes = CType(index, DSCamCapture.FrameSizes)
+        Dim selectedFrameSize As DSCamCapture.FrameSizes = CType(ComboBox_FrameSize.SelectedIndex, DSCamCapture.FrameSizes)
         cam.Pause()
         ' The capture is released before reconnecting the same device to draw into Form14's
         ' picture box.
         cam.Dispose()
         Form14.Visible = True
-        cam.ConnectToDevice(ComboBox_Devices.SelectedIndex, 5, Form14.PictureBox1.ClientSize, frame0, Form14.PictureBox1.Handle)
+        cam.ConnectToDevice(ComboBox_Devices.SelectedIndex, 5, Form14.PictureBox1.ClientSize, selectedFrameSize, Form14.PictureBox1.Handle)
         cam.Start()
 
     End Sub

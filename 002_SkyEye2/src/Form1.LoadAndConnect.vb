@@ -215,11 +215,9 @@ Partial Public Class Form1
 
             Button_Connect.Text = "Connecting"
 
-            Dim selectedFrameSize As DSCamCapture.FrameSizes
-            Dim nOffset As Integer = ComboBox_FrameSize.SelectedIndex
             ' The list index is cast straight to the enum. This is correct only while the list
             ' keeps GetNames order and the enum values run 0, 1, 2… with no gaps.
-            selectedFrameSize = CType(nOffset, DSCamCapture.FrameSizes)
+            Dim selectedFrameSize As DSCamCapture.FrameSizes = CType(ComboBox_FrameSize.SelectedIndex, DSCamCapture.FrameSizes)
             ' AndAlso connects only when the counter is 1, never on the disconnect click.
             If camConnectToggle = 1 AndAlso cam.ConnectToDevice(ComboBox_Devices.SelectedIndex, 5, PictureBox1.ClientSize, selectedFrameSize, PictureBox1.Handle) Then
                 ' A device name containing "DF" takes the branch with gain, exposure and
@@ -252,7 +250,7 @@ Partial Public Class Form1
                     Button_Connect.Text = "Disconnect"
                     If TISCamConnected = True And _gainValue.Value >= 1 Then
                         ' CInt rounds the camera's gain to the nearest whole value for the slider.
-                        trackBarGain.Value = CInt((_gainValue.Value))
+                        trackBarGain.Value = CInt(_gainValue.Value)
                     End If
 
                     NumericUpDown_Interval.Visible = False
@@ -265,7 +263,7 @@ Partial Public Class Form1
                     End If
                     ToolStripButtonprogSetting.Enabled = True
 
-                    _colorSaturation.Value = CDbl(Form13.TrackBarSaturation.Value)
+                    _colorSaturation.Value = Form13.TrackBarSaturation.Value
                     ComboBox_Devices.Enabled = False
                     ComboBox_FrameSize.Enabled = False
 

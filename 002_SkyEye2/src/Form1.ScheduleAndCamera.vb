@@ -82,12 +82,6 @@ Partial Public Class Form1
 
          Dim myGainValue As String = ""
 
-         If TISCamConnected Then
-
-            Dim gainString As String = _gainValue.Value.ToString
-
-         End If
-
          ' Gain is read only from a TIS camera; for any other camera the string stays empty and
          ' the gain line is not drawn.
          If TISCamConnected Then myGainValue = _gainValue.Value.ToString
@@ -108,7 +102,7 @@ Partial Public Class Form1
          Using newGraphics As Graphics = Graphics.FromImage(pict)
 
             ' Draw string to screen.
-            newGraphics.DrawString("Frame: " & PicNumber - (1.ToString), myFont, dataSolidBrush, myPointFFrame)
+            newGraphics.DrawString("Frame: " & PicNumber - 1, myFont, dataSolidBrush, myPointFFrame)
             newGraphics.DrawString(strDate, myFont, dataSolidBrush, myPointDate)
             newGraphics.DrawString(strTime, myFont, dataSolidBrush, myPointTime)
 
@@ -302,8 +296,7 @@ Partial Public Class Form1
    ''' </summary>
    Sub UploadPlaceholder()
       Try
-         Dim stringPH As String = My.Settings.placeholder
-         If stringPH <> "" Then
+         If My.Settings.placeholder <> "" Then
             UploadUserPlaceholder()
          Else
             UploadGenericPlaceholder()
@@ -425,8 +418,7 @@ Partial Public Class Form1
    ''' </summary>
    Sub WriteErrorLog()
       Try
-         Dim dateVariable As New DateTime
-         dateVariable = DateTime.Now
+         Dim dateVariable As DateTime = DateTime.Now
 
          Dim timeString As String = dateVariable.ToString("h:mm:ss tt")
 
@@ -439,8 +431,7 @@ Partial Public Class Form1
          If My.Computer.FileSystem.FileExists(filename) = True Then
             Dim countLines As Integer = System.IO.File.ReadAllLines(filename).Count ' counts the error lines in the file
             If countLines > 100 Then
-               Dim logFile As New List(Of String)
-               logFile = System.IO.File.ReadAllLines(filename).ToList ' copies the error lines to a list
+               Dim logFile As List(Of String) = System.IO.File.ReadAllLines(filename).ToList ' copies the error lines to a list
                ' The oldest lines are removed down to 100, as each entry adds at least two.
                logFile.RemoveRange(0, countLines - 100) ' removes the lines past the newest 100
                System.IO.File.WriteAllLines(filename, logFile.ToArray) ' writes the newest 100 lines

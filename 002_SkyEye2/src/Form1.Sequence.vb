@@ -216,10 +216,7 @@ Partial Public Class Form1
             If topFolder = "" Then
                 Timer_Sequence.Enabled = False
                 Button_StartSequence.Text = "Start Sequence"
-                Dim msg As String, title As String, result As DialogResult
-                msg = "  Please specify folder location before proceeding."
-                title = "SkyEye 2"
-                result = MessageBox.Show(msg, title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show("  Please specify folder location before proceeding.", "SkyEye 2", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 FolderDialog()
                 ' Cancelled: no folder, so no frame is taken.
@@ -387,10 +384,6 @@ Partial Public Class Form1
                 DarkBitmap = New Bitmap(IO.Path.GetFullPath(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\SkyEye2\DarkFrame.bmp"))
             End If
 
-            Dim ExposureFactor As Integer
-
-            If TISCamConnected Then ExposureFactor = _exposureValue.Value
-
             'generate new ckmsBmap from Bitmap 1
             Dim cloneBitmap As Bitmap
             Dim bitmapRectangle As System.Drawing.Rectangle
@@ -516,10 +509,6 @@ Partial Public Class Form1
             If stopApp = False Then Exit Sub
 
             If My.Computer.FileSystem.FileExists(FullFileName) Then bmap = Bitmap.FromFile(IO.Path.GetFullPath(FullFileName)) Else ErrorMessage = "bmap file not found" : WriteErrorLog() : Exit Sub
-
-            Dim ExposureFactor As Integer
-
-            If TISCamConnected Then ExposureFactor = _exposureValue.Value
 
             'generate new ckmsBmap from Bitmap 1
             Dim cloneBitmap As Bitmap

@@ -70,7 +70,6 @@ Public Class Form15
             Length = Math.Abs(myBitMapData.Stride) * myBitMap.Height
             Dim RGBArray(Length - 1) As Byte
             System.Runtime.InteropServices.Marshal.Copy(pnt, RGBArray, 0, Length)
-            System.Runtime.InteropServices.Marshal.Copy(pnt, RGBArray, 0, Length)
             Dim k As Integer = 0
             Dim ADU_SUM As Double
             For k = 0 To RGBArray.Length - 1

@@ -501,7 +501,7 @@ Public Class Form2
             If (SelectedString.Contains("<")) Then
                 ' Removes 11 characters from the "<". That is the "<Folder>" prefix plus its three
                 ' spaces, so "<Folder>   cam" becomes "cam".
-                Selected_TextBox.Text = SelectedString.Remove((SelectedString.IndexOfAny("<")), 11)
+                Selected_TextBox.Text = SelectedString.Remove(SelectedString.IndexOfAny("<"), 11)
             Else
                 Selected_TextBox.Text = SelectedString
             End If

@@ -18,9 +18,9 @@ Public Class Form6
             ' The frame size text is split at its last "x", e.g. "1280x960" gives rows "1280" and
             ' columns "960". Text with no "x" throws here and is caught below.
             Dim rows As String = frSizeString.Substring(0, frSizeString.LastIndexOf("x"))
-            Dim columns As String = frSizeString.Substring((frSizeString.LastIndexOf("x") + 1))
+            Dim columns As String = frSizeString.Substring(frSizeString.LastIndexOf("x") + 1)
             ' Continuing the example, 1280 * 960 gives "1228800 pixels".
-            lblPixCount.Text = CInt((rows * CInt(columns))).ToString & " pixels"
+            lblPixCount.Text = CInt(rows * CInt(columns)).ToString & " pixels"
             lblFrame.Text = rows & " x " & columns
 
             'Information set when capturing
@@ -32,7 +32,7 @@ Public Class Form6
             lblVideoFormat.Text = Form8.ComboBoxFormat.Text
             lblFrameCount.Text = (Form8.tdayFrameCount + Form8.ydayFrameCount).ToString
             ' The size is divided by 1,000,000 (decimal megabytes), e.g. 2,500,000 shows "2.5 MB".
-            lblVidSize.Text = Math.Round((Form8.videoSize / 1000000), 1).ToString & " MB"
+            lblVidSize.Text = Math.Round(Form8.videoSize / 1000000, 1).ToString & " MB"
 
             'Camera info
             lblMake.Text = Form1.ComboBox_Devices.Text

@@ -115,7 +115,6 @@ Public Class Form8
                             Dim arr() As String = LL.Split(","c)
                             If arr.Length >= 2 Then
                                 Dim NL, WL As System.Nullable(Of Double)
-                                NL = Nothing : WL = Nothing
                                 If Double.TryParse(arr(0), Nothing) Then
                                     NL = CDbl(arr(0))
                                 End If
@@ -123,10 +122,7 @@ Public Class Form8
                                     WL = CDbl(arr(1))
                                 End If
                                 If NL.HasValue AndAlso WL.HasValue Then
-                                    Dim TMP As New LatLon
-                                    TMP.Latitud = NL
-                                    TMP.Longitud = WL
-                                    RES = TMP
+                                    RES = New LatLon With {.Latitud = NL, .Longitud = WL}
                                 End If
                             End If
                         End If
@@ -371,7 +367,7 @@ Public Class Form8
             If Not System.IO.Directory.Exists(SavedPath & "\SubFolder") Then System.IO.Directory.CreateDirectory(SavedPath & "\SubFolder")
             ' The batch file calls plain "mencoder" from SubFolder, which DoWork makes the current
             ' directory, so a copy of the program sits there.
-            My.Computer.FileSystem.CopyFile((Application.StartupPath & "\mencoder.exe"), sOriginalDirectory & "SubFolder\" & "mencoder.exe", True)
+            My.Computer.FileSystem.CopyFile(Application.StartupPath & "\mencoder.exe", sOriginalDirectory & "SubFolder\" & "mencoder.exe", True)
             If ckbxIntervalChecked Then
                 swatch.Reset()
                 swatch.Start()
@@ -648,7 +644,7 @@ Public Class Form8
             Catch ex As Exception
             End Try
             If Not System.IO.Directory.Exists(SavedPath & "\SubFolder") Then System.IO.Directory.CreateDirectory(SavedPath & "\SubFolder")
-            My.Computer.FileSystem.CopyFile((Application.StartupPath & "\mencoder.exe"), sOriginalDirectory & "SubFolder\" & "mencoder.exe", True)
+            My.Computer.FileSystem.CopyFile(Application.StartupPath & "\mencoder.exe", sOriginalDirectory & "SubFolder\" & "mencoder.exe", True)
             ProgressBar1.Value = 40
             If Form1.makingAnomalyMovie Then
                 ' FileCountAmount adds yesterday's frame count on top of its earlier value.
@@ -854,8 +850,8 @@ Public Class Form8
         Try
             ' For example, sunrise 06:40 with 30 before gives 06:10, and sunset 19:50 with 45
             ' after gives 20:35. Any failure leaves the labels as they were.
-            lblAdjStart.Text = (sunRise.AddMinutes(-numUpDnBeforeSunrise.Value).ToShortTimeString())
-            lblAdjStop.Text = (sunSet.AddMinutes(nmUpDnAfterSunset.Value).ToShortTimeString())
+            lblAdjStart.Text = sunRise.AddMinutes(-numUpDnBeforeSunrise.Value).ToShortTimeString()
+            lblAdjStop.Text = sunSet.AddMinutes(nmUpDnAfterSunset.Value).ToShortTimeString()
         Catch ex As Exception
         End Try
     End Sub
