@@ -181,7 +181,7 @@ Public Class Form7
                 ' The Double result is rounded to an Integer on assignment: 30 fps gives 33 ms,
                 ' and 60 fps gives 17 ms. NumericUpDown1's range of 1 to 60 keeps the divisor
                 ' nonzero.
-                Timer1.Interval = 1000 / (Framerate)
+                Timer1.Interval = 1000 / Framerate
                 Timer1.Enabled = True
                 Play.Text = "Pause"
 
@@ -378,7 +378,7 @@ Public Class Form7
     End Sub
     Public Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
         Framerate = Convert.ToInt32(NumericUpDown1.Value)
-        Timer1.Interval = 1000 / (Framerate)
+        Timer1.Interval = 1000 / Framerate
     End Sub
 
     Public Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
@@ -465,7 +465,7 @@ Public Class Form7
     Private Sub Create_FPS_Up_Dn_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Create_FPS_Up_Dn.ValueChanged
         fps = Convert.ToInt32(Create_FPS_Up_Dn.Value)
     End Sub
-    Public Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MovieFormatComboBox.SelectedIndexChanged
+    Public Sub MovieFormatComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MovieFormatComboBox.SelectedIndexChanged
 
         If MovieFormatComboBox.SelectedIndex = 0 Then
             FormatType = "mp4"
@@ -776,7 +776,7 @@ Public Class Form7
             Form1.WriteErrorLog()
         End Try
     End Sub
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detection_Button.Click
+    Private Sub Detection_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detection_Button.Click
         ' startButtontoggle means 0 idle, 1 scanning and 2 pause requested. scanPause cycles 1, 2,
         ' 0, and a value of 2 ends the scan inside Detect.
         startButtontoggle = startButtontoggle + 1
@@ -880,7 +880,7 @@ Public Class Form7
             ' Worked example: intensity 100 gives 255 / 100 / ln 2.4 (0.8755) = 2.9. Black (0)
             ' gives 1 / 0 = Infinity in Double arithmetic, and the cap below turns that into 15.
             ' ColorIntensity's String result is converted to a number here.
-            Magnitude = (Math.Round(((1 / ColorIntensity()) * 255 / Math.Log(2.4)), 1))
+            Magnitude = Math.Round(1 / ColorIntensity() * 255 / Math.Log(2.4), 1)
             If Magnitude > 15 Then
                 Magnitude = 15
             End If
@@ -911,14 +911,14 @@ Public Class Form7
         C = bmp.GetPixel(0, 0)
         bmp.Dispose()
         ' Plain mean of the three channels, e.g. R, G, B = 90, 100, 110 gives 100.
-        Return (Math.Round((Math.Round(C.R) + Math.Round(C.G) + Math.Round(C.B)) / 3))
+        Return Math.Round((Math.Round(C.R) + Math.Round(C.G) + Math.Round(C.B)) / 3)
 
     End Function
     Private Sub TrackBar2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2.Scroll
         sensitivity = TrackBar2.Value
     End Sub
 
-    Public Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Public Sub Form7_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
     End Sub
     Private Sub TextBox1_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.MouseHover
         ToolTip1.InitialDelay = 50
@@ -986,7 +986,7 @@ Public Class Form7
         zoomFactor = 1
         ZoomOut()
     End Sub
-    Private Sub TimerZooIn_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerZoomIn.Tick
+    Private Sub TimerZoomIn_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerZoomIn.Tick
         ZoomIn()
     End Sub
     Private Sub btnZoomIn_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnZoomIn.MouseDown
